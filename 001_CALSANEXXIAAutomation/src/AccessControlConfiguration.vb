@@ -32,7 +32,7 @@ End Class
 <Serializable()> _
 Public Class AccessControlEntry
 
-    Public AccountName As String
+    Public AccountName As String = ""
     Public AccessType As AccessType
 
 End Class

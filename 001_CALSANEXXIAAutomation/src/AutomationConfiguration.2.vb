@@ -298,8 +298,8 @@ End Class
 Public Class GroupCreateTask
     Inherits AutomationTask
 
-    Public LDAPPath As String
-    Public GroupName As String
+    Public LDAPPath As String = ""
+    Public GroupName As String = ""
     Public UpdateExistingGroup As Boolean = False
     Public UpdateExistingGroupScope As Boolean = False
     Public MoveExistingGroup As Boolean = False

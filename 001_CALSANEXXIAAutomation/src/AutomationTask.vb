@@ -238,6 +238,8 @@ Public MustInherit Class AutomationTask
         If NewValueIsVariable Then
             NewValue = "[" & NewVariableName & "]"
         End If
+        ' Regex.Replace reads "$" in a replacement as a token: escape it so the value goes in literally
+        NewValue = NewValue.Replace("$", "$$")
 
         ' Check the object
         RecurseReplaceVariableUsage(VariableName, NewValue, oObject, NewValueIsVariable)
@@ -522,8 +524,6 @@ Public MustInherit Class AutomationTask
             For Each oPropertyInfo In oObject.GetType().GetProperties()
                 If oPropertyInfo.PropertyType.Name = "String" Then
                     Dim Value As String = oPropertyInfo.GetValue(oObject, Nothing).ToString
-                    ' NewValue is passed to Regex.Replace as a replacement pattern, so any "$"
-                    ' inside it is read as a substitution token rather than as literal text.
                     Dim NewString As String = Regex.Replace(Value, "\[" & VariableName & "]", NewValue, RegexOptions.IgnoreCase)
                     ' Every string property is written back, even when nothing matched. Each
                     ' public string property must therefore have a setter.
@@ -665,7 +665,7 @@ Public Class StringObject
     ''' <summary>
     ''' The Value of the String
     ''' </summary>
-    Public Value As String
+    Public Value As String = ""
 
     ''' <summary>
     ''' Returns a String Representation of the object

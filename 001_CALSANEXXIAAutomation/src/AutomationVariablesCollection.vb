@@ -14,7 +14,7 @@ Public Class AutomationVariablesCollection
     ''' display name is empty, so a second variable added this way clashes unless the first was
     ''' given a display name.
     ''' </summary>
-    Public Function Add(ByVal VariableName As String) As AutomationVariable
+    Public Overloads Function Add(ByVal VariableName As String) As AutomationVariable
 
         Dim var As New AutomationVariable(VariableName)
         MyBase.Add(var)

@@ -36,11 +36,8 @@ End Sub
             End If
         End Get
         Set(ByVal Value As Boolean)
-            If Value = True Then
-                oTrue.Checked = True
-            Else
-                oFalse.Checked = True
-            End If
+            oTrue.Checked = Value
+            oFalse.Checked = Not Value
         End Set
     End Property
 
