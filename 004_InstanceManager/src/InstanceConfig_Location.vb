@@ -26,7 +26,9 @@ Public Class InstanceConfig_Location
         If PathModified Then
             Return
         End If
-
+        ' The default follows the page's own example, D:\applications\xiaserver: a folder named
+        ' after the instance under "applications" on the drive the Instance Manager runs from.
+        Me.txtPath.Text = Path.Combine(Path.Combine(Path.GetPathRoot(Application.StartupPath), "applications"), Me.txtInstanceName.Text)
     End Sub
 
     Private Sub TestInstanceExists(ByVal InstanceName As String)

@@ -344,7 +344,7 @@ Public Class frmMaster
         Next
     End Sub
 
-    Private Sub lnkShowDiagnostics_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkShowDiagnostics.LinkClicked
+    Private Sub lnkShowDiagnostics_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lnkShowDiagnostics.LinkClicked, PictureBox1.Click
         ' Opens the log folder through the shell.
         System.Diagnostics.Process.Start(My.Application.Log.DefaultFileLogWriter.CustomLocation.ToString)
     End Sub
@@ -387,7 +387,7 @@ Public Class frmMaster
         End
     End Sub
 
-    Private Sub llInstanceManagerHelp_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llInstanceManagerHelp.LinkClicked
+    Private Sub llInstanceManagerHelp_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles llInstanceManagerHelp.LinkClicked, PictureBox2.Click
         'Show the help context sensitive
         Try
             Help.ShowHelp(Me, XIAHelpFile, System.Windows.Forms.HelpNavigator.Topic, "pages\Installation\instancemanagement.htm")

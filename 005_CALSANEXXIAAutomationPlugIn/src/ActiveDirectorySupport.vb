@@ -166,20 +166,20 @@ Public Class ActiveDirectorySupport
 
         Select Case oVariable.ADSearchType
             ' Custom keeps the configured filter and property as entered.
-            Case ADSearchType.Custom
+            Case ADSearchType.CustomSearch
                 ' Do nothing as custom
 
-            Case ADSearchType.Disabled
+            Case ADSearchType.DisabledAccounts
                 LDAPSearchProperty = "samAccountName"
                 ' 1.2.840.113556.1.4.803 is the LDAP bitwise-AND matching rule, and bit 2 of
                 ' userAccountControl marks a disabled account. Enabled negates the same test.
                 LDAPSearchFilter = "(&(objectCategory=person)(objectClass=user)(userAccountControl:1.2.840.113556.1.4.803:=2))"
 
-            Case ADSearchType.Enabled
+            Case ADSearchType.EnabledAccounts
                 LDAPSearchProperty = "samAccountName"
                 LDAPSearchFilter = "(&(objectCategory=person)(objectClass=user)(!userAccountControl:1.2.840.113556.1.4.803:=2))"
 
-            Case ADSearchType.Expired
+            Case ADSearchType.UsersPasswordDoesntExpire
                 LDAPSearchProperty = "samAccountName"
                 LDAPSearchFilter = "(&(objectCategory=person)(objectClass=user)(userAccountControl:1.2.840.113556.1.4.803:=65536))"
 

@@ -130,7 +130,7 @@ Public MustInherit Class AutomationAgent
         End If
 
         ' Throw a new exception with detail, and a reference to the exception
-        If oAutomationTask.TaskFailureAction = FailureAction.StopExecutionAndReportError Then
+        If oAutomationTask.TaskFailureAction = FailureAction.Abort Then
             ' The original exception is kept as InnerException.
             Throw New ApplicationException("The " & AutomationAgentName & " encountered an error performing task '" & oAutomationTask.TaskName & "' - error: " & ex.Message & ExceptionDetail, ex)
         End If

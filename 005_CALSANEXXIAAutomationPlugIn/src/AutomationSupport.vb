@@ -56,7 +56,7 @@ Public Class AutomationSupport
                     End If
 
                     ' If the Variable is a boolean value, then manage the value check accordingly
-                    If oVariable.VariableType = VariableType.BooleanType Then
+                    If oVariable.VariableType = VariableType.TrueFalse Then
                         ' An empty value takes the default only for the parse test. The dictionary
                         ' value stays empty.
                         If Value.Length = 0 Then Value = oVariable.DefaultBoolean
@@ -89,7 +89,7 @@ Public Class AutomationSupport
                         Dim FoundADObject As Boolean = False
                         ' A live directory search runs on every validation. The value must equal
                         ' one returned entry, ignoring case.
-                        If oVariable.VariableType = VariableType.ADSearch Then
+                        If oVariable.VariableType = VariableType.ActiveDirectorySearch Then
                             For Each Option_Value As String In ActiveDirectorySupport.SearchActiveDirectory(oVariable)
                                 If Option_Value.ToLower = Value.ToLower Then
                                     FoundOption = True
@@ -145,7 +145,7 @@ Public Class AutomationSupport
         ' Setup any default values
         Select Case oVariable.VariableDataType
 
-            Case VariableDataType.ActiveDirectoryPassword
+            Case VariableDataType.Custom
                 ' Do Nothing since we're bypassing the Automatic RegExp for Passwords, the Variables Regular Expression properties 
                 ' will be manually entered for AD
 
@@ -172,22 +172,22 @@ Public Class AutomationSupport
         ' Setup any default values
         Select Case VariableDataType
 
-            Case VariableDataType.ActiveDirectoryPassword
+            Case VariableDataType.Custom
                 ' Do Nothing since we're bypassing the Automatic RegExp for Passwords, the Variables Regular Expression properties 
                 ' will be manually entered for AD
 
-            Case VariableDataType.None
+            Case VariableDataType.FreeInput
                 ' No validation
                 RegExpInfo.ValidationExpression = ""
 
             ' These patterns are anchored and use *, so the whole value must match and an empty
             ' value passes. Only RequiredField rejects emptiness.
-            Case VariableDataType.Alphanumeric
+            Case VariableDataType.AlphaNumericText
                 ' Alphanumeric
                 RegExpInfo.ValidationExpression = "^[A-Za-z0-9]*$"
                 RegExpInfo.ValidationError = "The value entered must be letters and numbers only"
 
-            Case VariableDataType.Alphabetical
+            Case VariableDataType.AlphaText
                 ' Alphabetical
                 RegExpInfo.ValidationExpression = "^[A-Za-z]*$"
                 RegExpInfo.ValidationError = "The value entered must be letters only"

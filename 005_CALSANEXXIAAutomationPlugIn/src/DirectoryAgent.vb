@@ -82,7 +82,7 @@ Public Class DirectoryAgent
             'Share the folder if specified
             Select Case oDirectoryTask.ShareDirectoryAction
 
-                Case ShareDirectoryAction.ReplaceShare
+                Case ShareDirectoryAction.CreateShare
                     Try
                         ' Shares already on this path are deleted first, and only then is the new
                         ' share created.
@@ -195,7 +195,7 @@ Public Class DirectoryAgent
                     If ShareCount = 0 Then
                         AuditEvent("Directory Share unchanged as there are no Shares to Delete for this path", AuditType.Success)
                     End If
-                Case ShareDirectoryAction.DoNothing
+                Case ShareDirectoryAction.DoNotShare
                     AuditEvent("Directory Share unchanged", AuditType.Success)
             End Select
 

@@ -129,13 +129,13 @@ Public Class GroupCreateAgent : Inherits AutomationAgent
                 ' a Windows NT 4.0 Domain (all controllers in a domain needs to be Windows NT 4.0) 
                 ' and a Windows 2000/2003 Domain that is in native mode does not support a domain local group
                 Select Case oGroupCreateTask.GroupScope
-                    Case CALSANEX.XIA.Automation.GroupScope.Universal
+                    Case CALSANEX.XIA.Automation.GroupScope.UniversalGroup
                         ' Each scope is OR-ed with the security-enabled flag, so this code only
                         ' produces security groups and never distribution groups.
                         oNewGroupEntry.Properties("groupType").Value = ActiveDs.ADS_GROUP_TYPE_ENUM.ADS_GROUP_TYPE_SECURITY_ENABLED Or ActiveDs.ADS_GROUP_TYPE_ENUM.ADS_GROUP_TYPE_UNIVERSAL_GROUP
-                    Case CALSANEX.XIA.Automation.GroupScope.[Global]
+                    Case CALSANEX.XIA.Automation.GroupScope.GlobalGroup
                         oNewGroupEntry.Properties("groupType").Value = ActiveDs.ADS_GROUP_TYPE_ENUM.ADS_GROUP_TYPE_SECURITY_ENABLED Or ActiveDs.ADS_GROUP_TYPE_ENUM.ADS_GROUP_TYPE_GLOBAL_GROUP
-                    Case CALSANEX.XIA.Automation.GroupScope.DomainLocal
+                    Case CALSANEX.XIA.Automation.GroupScope.DomainLocalGroup
                         oNewGroupEntry.Properties("groupType").Value = ActiveDs.ADS_GROUP_TYPE_ENUM.ADS_GROUP_TYPE_SECURITY_ENABLED Or ActiveDs.ADS_GROUP_TYPE_ENUM.ADS_GROUP_TYPE_DOMAIN_LOCAL_GROUP
                     ' No groupType is set here, but the CommitChanges below still runs.
                     Case Else

@@ -39,7 +39,7 @@ Public Class MailboxEnableAgent
             Select Case oMailboxEnableTask.ExchangeMode
 
                 ' Both single-partition modes share the CDOEXM path.
-                Case ExchangeVersion.Exchange2000SinglePartition, ExchangeVersion.Exchange2003SinglePartition
+                Case ExchangeVersion.Exchange2000, ExchangeVersion.Exchange2003
                     ' Mailbox Enable for Exchange 2000 or 2003
                     MailboxEnable200x()
 

@@ -12,7 +12,7 @@ Imports CALSANEX.XIA.Automation
     ''' <summary>
     ''' Returns Nothing for an unknown name. Setting an unknown name appends a new entry.
     ''' </summary>
-    Default Public Property [FindByName](ByVal VariableName As String) As String
+    Default Public Property Item(ByVal VariableName As String) As String
         Get
             VariableName = NormaliseVariableName(VariableName)
             If Not Variables Is Nothing Then
@@ -141,8 +141,8 @@ Public Class VariableSupport
                     ' we are dealing with XIA Core Variables
                     MyKey = "\" & KVP.Key
                 End If
-                ' replace the username into the Item Name
-                StringValue = System.Text.RegularExpressions.Regex.Replace(StringValue, "\[" & MyKey & "]", KVP.Value, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+                ' replace the username into the Item Name ("$" in a replacement is a token: escape it so the value goes in literally)
+                StringValue = System.Text.RegularExpressions.Regex.Replace(StringValue, "\[" & MyKey & "]", KVP.Value.ToString.Replace("$", "$$"), System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             Next
             ' Did we manage to cope with the items in the Value, or are there still unknown Variables present?
             If StringValue.Contains("[") Or StringValue.Contains("]") Then

@@ -69,9 +69,9 @@ End Class
 
     Public Sub New()
         Try
-            ' "~" opens the web.config at the application root, and the saves below write to that
-            ' file.
-            oConfiguration = WebConfigurationManager.OpenWebConfiguration("~")
+            ' The application's own virtual path opens the web.config at the application root (under
+            ' Mono "~" opens the machine-wide one), and the saves below write to that file.
+            oConfiguration = WebConfigurationManager.OpenWebConfiguration(System.Web.HttpRuntime.AppDomainAppVirtualPath)
 
         Catch Ex As Exception
             Throw New ApplicationException("Could not create a new XIAServerConfiguration " & Ex.Message, Ex)
@@ -179,8 +179,9 @@ End Class
     Public Sub UpdateWebConfig()
         Try
 
-            ' Commit Web.Config Changes
-            oConfiguration.Save(ConfigurationSaveMode.Full)
+            ' Commit Web.Config Changes (only what changed: Mono writes every inherited section in
+            ' Full mode, with values it then refuses when the site starts again)
+            oConfiguration.Save(ConfigurationSaveMode.Modified)
 
             ' Now refresh sections
             ConfigurationManager.RefreshSection("appSettings")

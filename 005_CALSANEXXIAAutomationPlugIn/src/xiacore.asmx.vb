@@ -3,7 +3,7 @@ Imports System.Web.Services.Protocols
 Imports System.ComponentModel
 Imports CALSANEX.XIA.Automation
 
-<System.Web.Services.WebService(Namespace:="http://xia.example/xia/namespace/xiacore", _
+<System.Web.Services.WebService(Namespace:="http://www.calsanex-solutions.co.uk/xia/namespace/xiacore", _
 Name:="XIA CORE", _
 Description:="The XIA Server Core Web Service provides central functionality for the configuration and use of XIA Server. Copyright (c) 2006-2007, Example Software.")> _
 <WebServiceBinding(ConformsTo:=WsiProfiles.BasicProfile1_1)> _

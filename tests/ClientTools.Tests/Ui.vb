@@ -1,0 +1,137 @@
+Imports System.Collections.Generic
+Imports System.Threading
+
+''' <summary>
+''' Runs a test on a thread of its own (the program's default form instances belong to it) and
+''' answers, as a user would, the dialogs that the program opens there.
+''' </summary>
+Friend Class Ui
+    Implements IDisposable
+
+    Private Class Answer
+        Public Matches As Func(Of Form, Boolean)
+        Public Act As Action(Of Form)
+    End Class
+
+    Private ReadOnly oAnswers As New List(Of Answer)
+    Private ReadOnly oFirstSeen As New Dictionary(Of Form, DateTime)
+    Private WithEvents oTimer As New System.Windows.Forms.Timer With {.Interval = 50}
+    ''' <summary>Title of every dialog that opened, in order</summary>
+    Public ReadOnly Seen As New List(Of String)
+    Public Failure As Exception
+
+    Public Shared Sub Run(ByVal oBody As Action(Of Ui))
+        Dim oError As Exception = Nothing
+        Dim oThread As New Thread(Sub()
+                                      Using oUi As New Ui
+                                          Try
+                                              oBody(oUi)
+                                          Catch ex As Exception
+                                              oError = ex
+                                          End Try
+                                          If oError Is Nothing Then oError = oUi.Failure
+                                      End Using
+                                  End Sub)
+        oThread.SetApartmentState(ApartmentState.STA)
+        oThread.Start()
+        If Not oThread.Join(120000) Then Throw New TimeoutException("The test did not finish")
+        If oError IsNot Nothing Then Throw New Exception(oError.ToString, oError)
+    End Sub
+
+    Private Sub New()
+        oTimer.Start()
+    End Sub
+
+    ''' <summary>Answers the next dialog of type T with the given action</summary>
+    Public Sub OnDialog(Of T As Form)(ByVal oAct As Action(Of T))
+        oAnswers.Add(New Answer With {.Matches = Function(f) TypeOf f Is T, .Act = Sub(f) oAct(CType(f, T))})
+    End Sub
+
+    ''' <summary>Answers the next dialog whose class has this name</summary>
+    Public Sub OnForm(ByVal sClass As String, ByVal oAct As Action(Of Form))
+        oAnswers.Add(New Answer With {.Matches = Function(f) f.GetType.Name = sClass, .Act = oAct})
+    End Sub
+
+    ''' <summary>Answers the next message box or dialog with this title</summary>
+    Public Sub OnDialog(ByVal sTitle As String, ByVal oAct As Action(Of Form))
+        oAnswers.Add(New Answer With {.Matches = Function(f) f.Text = sTitle, .Act = oAct})
+    End Sub
+
+    ''' <summary>Presses a message box button</summary>
+    Public Sub OnMessage(ByVal sTitle As String, ByVal oResult As DialogResult)
+        OnDialog(sTitle, Sub(f) f.DialogResult = oResult)
+    End Sub
+
+    Public ReadOnly Property AllAnswered() As Boolean
+        Get
+            Return oAnswers.Count = 0
+        End Get
+    End Property
+
+    ''' <summary>Lets the program run until the condition holds</summary>
+    Public Sub Until(ByVal oCondition As Func(Of Boolean), Optional ByVal iSeconds As Integer = 20)
+        Dim dEnd As DateTime = DateTime.Now.AddSeconds(iSeconds)
+        While Not oCondition()
+            If DateTime.Now > dEnd Then Throw New TimeoutException("Waited in vain; dialogs seen: " & String.Join(", ", Seen.ToArray))
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+    End Sub
+
+    Private Sub oTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles oTimer.Tick
+        Dim oForms As New List(Of Form)
+        For Each f As Form In Application.OpenForms
+            oForms.Add(f)
+        Next
+        For Each f As Form In oForms
+            If f.IsDisposed OrElse Not f.Visible OrElse Not f.Modal Then Continue For
+            If Not oFirstSeen.ContainsKey(f) Then
+                oFirstSeen(f) = DateTime.Now
+                Seen.Add(f.Text)
+                Continue For
+            End If
+            ' Acts once the dialog has settled (its Shown handlers have run)
+            If DateTime.Now < oFirstSeen(f).AddMilliseconds(150) Then Continue For
+            Dim oAnswer As Answer = oAnswers.Find(Function(a) a.Matches(f))
+            If oAnswer Is Nothing Then
+                ' A dialog nobody expected: close it, so the test fails instead of hanging
+                If DateTime.Now > oFirstSeen(f).AddSeconds(5) Then
+                    If Failure Is Nothing Then Failure = New Exception("Unexpected dialog: " & f.Text)
+                    f.DialogResult = DialogResult.Cancel
+                End If
+                Continue For
+            End If
+            oAnswers.Remove(oAnswer)
+            oFirstSeen.Remove(f)
+            Try
+                oAnswer.Act(f)
+            Catch ex As Exception
+                If Failure Is Nothing Then Failure = ex
+                f.DialogResult = DialogResult.Cancel
+            End Try
+            Exit For
+        Next
+    End Sub
+
+    ''' <summary>Types a path into a file dialog and presses its Open or Save button</summary>
+    Public Shared Sub ChooseFile(ByVal oDialog As Form, ByVal sPath As String)
+        Dim oName As ComboBox = Nothing
+        Dim oButton As Button = Nothing
+        FindFileControls(oDialog, oName, oButton)
+        oName.Text = sPath
+        oButton.PerformClick()
+    End Sub
+
+    Private Shared Sub FindFileControls(ByVal oParent As Control, ByRef oName As ComboBox, ByRef oButton As Button)
+        For Each c As Control In oParent.Controls
+            If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then oName = CType(c, ComboBox)
+            If TypeOf c Is Button AndAlso (c.Text.Replace("&", "") = "Save" OrElse c.Text.Replace("&", "") = "Open") Then oButton = CType(c, Button)
+            FindFileControls(c, oName, oButton)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        oTimer.Dispose()
+        If Failure Is Nothing AndAlso oAnswers.Count <> 0 Then Failure = New Exception(oAnswers.Count & " expected dialog(s) never opened; seen: " & String.Join(", ", Seen.ToArray))
+    End Sub
+End Class
