@@ -647,7 +647,7 @@ Partial Class frmAccountCreateTask
         '
         Me.Header.BackColor = System.Drawing.Color.Transparent
         Me.Header.HeaderText = "Create or Update an Active Directory Account"
-        Me.Header.Icon = ClientTools.TabHeader.ImageType.addsecurity
+        Me.Header.Icon = 4
         Me.Header.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Header.LineOffset = 230
         Me.Header.Location = New System.Drawing.Point(-3, -3)

@@ -53,7 +53,7 @@ Public Class frmAccountProperty
             Me.cboBooleanValue.Items.Add("True")
             Me.cboBooleanValue.Items.Add("False")
             For Each oVar As AutomationVariable In CurrentProfile.AutomationVariables
-                If oVar.VariableType = VariableType.Boolean Then
+                If oVar.VariableType = VariableType.TrueFalse Then
                     ' Boolean variables are offered as "[Name]", so a stored Boolean value can be
                     ' a variable reference instead of True or False.
                     Me.cboBooleanValue.Items.Add("[" & oVar.VariableName & "]")

@@ -45,7 +45,8 @@ Public Class frmAccountSelector
         txtAccountSource.Text = My.Computer.Name & " (Local Computer)"
         EnumerateAccounts()
         txtSelectedAccounts.Text = ""
-        MyBase.ShowDialog()
+        ' Cancel or closing the window selects nothing.
+        If MyBase.ShowDialog() <> DialogResult.OK Then Return New StringCollection
         Return AccountsSelected
     End Function
 

@@ -4,6 +4,11 @@ Partial Public Class frmAutomationProfiles
 
     'Force the user to save there changes when closing
     Private Sub frmAutomationProfiles_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' After a failed load there is nothing of the user's to save.
+        If bLoadFailed Then
+            Me.Dispose()
+            Exit Sub
+        End If
         'Message Box Check
         Select Case MessageBox.Show("Would you like to Save before you exit?", "Save Before Exit?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             Case Windows.Forms.DialogResult.Cancel

@@ -6,6 +6,8 @@ Imports System.IO
 Partial Public Class frmAutomationProfiles
     Inherits System.Windows.Forms.Form
 
+    Private bLoadFailed As Boolean = False
+
     Private Sub LoadSettings()
         Try
             modMaster.LogEvent("Starting to Load Settings...")
@@ -22,8 +24,10 @@ Partial Public Class frmAutomationProfiles
         Catch ex As Exception
             modMaster.LogEvent("Could not Load Configuration File: " & ex.Message, TraceEventType.Information)
             MessageBox.Show("Could not load configuration file: " & ex.Message, "Error Loading Configuration", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            ' The form cannot work without a configuration, so a failed load closes it. The
-            ' Finally block still restores the cursor.
+            ' The form cannot work without a configuration, so a failed load closes it without
+            ' offering to save: a save would send the empty or stale in-memory configuration over
+            ' the server's. The Finally block still restores the cursor.
+            bLoadFailed = True
             Me.Close()
         Finally
             Cursor = Cursors.Default
@@ -72,7 +76,7 @@ Partial Public Class frmAutomationProfiles
             MessageBox.Show("Could not save file: " & ex.Message, "Error Saving File", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
-    Private Sub mnuFileSaveAs_Click()
+    Private Sub mnuFileSaveAs_Click() Handles mnuFileSaveAs.Click, tsSaveAsXML.Click
         SaveSettingsAs()
     End Sub
     Private Sub mnuFile_ImportConfiguration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFile_ImportConfiguration.Click
@@ -257,7 +261,7 @@ Partial Public Class frmAutomationProfiles
         RenderProfile()
     End Sub
 
-    Private Sub mnuFile_NewConfiguration_Click()
+    Private Sub mnuFile_NewConfiguration_Click() Handles mnuFile_NewConfiguration.Click, tsNewConfiguration.Click
         If System.Windows.Forms.MessageBox.Show("WARNING: Creating a new configuration will completely erase all current Automation Settings." & System.Environment.NewLine & System.Environment.NewLine & "Would you like to Proceed?", _
                        "Erase All Settings?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
 
@@ -270,10 +274,10 @@ Partial Public Class frmAutomationProfiles
             MessageBox.Show("Could not create a new configuration" & ex.Message, "Configuration Creation Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
-    Private Sub mnuFile_Close_Click()
+    Private Sub mnuFile_Close_Click() Handles mnuFile_Close.Click
         Me.Close()
     End Sub
-    Private Sub DeleteProfile_Click()
+    Private Sub DeleteProfile_Click() Handles ctxmProfiles_Delete.Click, mnuEdit_DeleteProfile.Click
         DeleteProfile()
     End Sub
     Public Sub DeleteProfile()
@@ -294,7 +298,7 @@ Partial Public Class frmAutomationProfiles
         End Try
     End Sub
 
-    Private Sub AddProfile_Click()
+    Private Sub AddProfile_Click() Handles ctxmProfiles_New.Click, mnuEdit_AddProfile.Click, lnkCreateAutomationProfile.LinkClicked, pbCreateAutomationProfile.Click
         NewProfile()
     End Sub
     Public Sub NewProfile()
@@ -311,7 +315,7 @@ Partial Public Class frmAutomationProfiles
         End Try
     End Sub
 
-    Private Sub RenameProfile_Click()
+    Private Sub RenameProfile_Click() Handles ctxmProfiles_Rename.Click, mnuEdit_RenameProfile.Click
         RenameProfile()
     End Sub
     Public Sub RenameProfile()
@@ -348,7 +352,7 @@ Partial Public Class frmAutomationProfiles
         End If
 
     End Sub
-    Private Sub mnuEdit_CopyProfile_Click()
+    Private Sub mnuEdit_CopyProfile_Click() Handles ctxmProfiles_Copy.Click, mnuEdit_CopyProfile.Click, tsCopyProfile.Click
         CopyProfile()
     End Sub
 
@@ -402,11 +406,11 @@ Partial Public Class frmAutomationProfiles
 
     End Sub
 
-    Private Sub ctxmProfiles_Opening()
+    Private Sub ctxmProfiles_Opening() Handles ctxmProfiles.Opening
         ToggleProfileControls()
     End Sub
 
-    Private Sub lnkConfigureAutomationProfile_LinkClicked()
+    Private Sub lnkConfigureAutomationProfile_LinkClicked() Handles ctxmProfiles_Properties.Click
         ' The dialog is filled from CurrentProfile before it is shown. On the root panel
         ' CurrentProfile is Nothing.
         frmProfileProperties.RenderSettings(CurrentProfile)
@@ -421,11 +425,11 @@ Partial Public Class frmAutomationProfiles
         ShowLogFolder()
     End Sub
 
-    Private Sub mnuHelp_Contents_Click()
+    Private Sub mnuHelp_Contents_Click() Handles lnkHelpAutomationProfile.LinkClicked, lnkHelpAutomationProfiles.LinkClicked, pbHelpAutomationProfiles.Click, mnuHelp_Contents.Click, tsHelp.Click
         FormSupport.ShowHelp()
     End Sub
 
-    Private Sub mnuFile_Save_Click()
+    Private Sub mnuFile_Save_Click() Handles mnuFile_Save.Click, tsSave.Click
         SaveSettings()
     End Sub
 
@@ -469,7 +473,7 @@ Partial Public Class frmAutomationProfiles
 
         GenerateAccessControls()
     End Sub
-    Private Sub lstvAccessControls_DoubleClick()
+    Private Sub lstvAccessControls_DoubleClick() Handles lstvAccessControls.DoubleClick
         EditSelectedAccessControl()
     End Sub
 
@@ -521,7 +525,7 @@ Partial Public Class frmAutomationProfiles
         ToggleVariableControls()
     End Sub
 
-    Private Sub lstvVariables_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstvVariables_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvVariables.SelectedIndexChanged
         ToggleVariableControls()
     End Sub
     Private Sub ToggleVariableControls()
@@ -557,7 +561,7 @@ Partial Public Class frmAutomationProfiles
         GenerateAutomationVariables()
     End Sub
 
-    Private Sub ctxmVariables_Properties_Click()
+    Private Sub ctxmVariables_Properties_Click() Handles ctxmVariables_Properties.Click
         EditSelectedVariable()
     End Sub
 
@@ -569,13 +573,13 @@ Partial Public Class frmAutomationProfiles
         frmVariable.ShowDialog()
         GenerateAutomationVariables()
     End Sub
-    Private Sub lstvVariables_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub lstvVariables_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lvVariables.DoubleClick
         EditSelectedVariable()
     End Sub
     Private Sub ctxmVariables_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxmVariables_Delete.Click
         DeleteVariable()
     End Sub
-    Private Sub lstvVariables_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub lstvVariables_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvVariables.KeyDown
         If e.KeyCode = Keys.Delete Then
             DeleteVariable()
         End If

@@ -24,10 +24,10 @@ Public Class frmDirectoryMoveTask
         Me.chkOverwriteExisting.Checked = oDirectoryMoveTask.OverwriteExistingDestination
 
         ' Any other Action value leaves the designer default, Copy Directory, selected.
-        If oDirectoryMoveTask.Action = DirectoryMoveTaskAction.CopyFolder Then
+        If oDirectoryMoveTask.Action = DirectoryMoveTaskAction.CopyDirectory Then
             Me.radCopyDirectory.Checked = True
         End If
-        If oDirectoryMoveTask.Action = DirectoryMoveTaskAction.MoveFolder Then
+        If oDirectoryMoveTask.Action = DirectoryMoveTaskAction.MoveDirectory Then
             Me.radMoveDirectory.Checked = True
         End If
 
@@ -75,10 +75,10 @@ Public Class frmDirectoryMoveTask
         oDirectoryMoveTask.OverwriteExistingDestination = Me.chkOverwriteExisting.Checked
         ' The two buttons share a group box, so only one of these branches sets Action.
         If Me.radCopyDirectory.Checked = True Then
-            oDirectoryMoveTask.Action = DirectoryMoveTaskAction.CopyFolder
+            oDirectoryMoveTask.Action = DirectoryMoveTaskAction.CopyDirectory
         End If
         If Me.radMoveDirectory.Checked = True Then
-            oDirectoryMoveTask.Action = DirectoryMoveTaskAction.MoveFolder
+            oDirectoryMoveTask.Action = DirectoryMoveTaskAction.MoveDirectory
         End If
 
 

@@ -582,7 +582,7 @@ Partial Class frmDirectoryTask
         '
         Me.Header.BackColor = System.Drawing.Color.Transparent
         Me.Header.HeaderText = "Create or Update a Directory"
-        Me.Header.Icon = ClientTools.TabHeader.FormIcons.AutomationTask
+        Me.Header.Icon = 12
         Me.Header.LineOffset = 150
         Me.Header.Location = New System.Drawing.Point(-3, -3)
         Me.Header.Name = "Header"

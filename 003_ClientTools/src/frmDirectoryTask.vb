@@ -109,15 +109,15 @@ Public Class frmDirectoryTask
             MessageBox.Show("Warning: Removing inherited NTFS permissions when there are no NTFS Permissions set will remove the ability for anyone to use this folder", "Security Warning", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
 
-        CheckControl(txtFileServer)
-        CheckControl(txtDirectoryPath)
+        FormSupport.CheckControl(txtFileServer)
+        FormSupport.CheckControl(txtDirectoryPath)
         ' A share name is required only when creating a share; deleting or not sharing accepts it
         ' blank.
-        If radShare_CreateShare.Checked Then CheckControl(txtShareName, tabShareConfiguration)
+        If radShare_CreateShare.Checked Then FormSupport.CheckControl(txtShareName, tabShareConfiguration)
         If radLimit_On.Checked Then
             ' This runs before the CInt below, so the conversion sees text that passed the numeric
             ' check.
-            CheckControlNumeric(txtLimit, "Maximum User Limit", tabShareConfiguration)
+            FormSupport.CheckControlNumeric(txtLimit, "Maximum User Limit", tabShareConfiguration)
             Dim iUserInput As Integer = CInt(txtLimit.Text)
             ' Zero is rejected here; the share tab is brought forward first so the user sees the
             ' field that failed.

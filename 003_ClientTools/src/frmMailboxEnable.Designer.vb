@@ -334,7 +334,7 @@ Partial Class frmMailboxEnable
         '
         Me.HeaderExchange.BackColor = System.Drawing.Color.Transparent
         Me.HeaderExchange.HeaderText = "Mailbox Enable Account"
-        Me.HeaderExchange.Icon = CalsanexOpsWeb.Common.Enums.wssIcon.User_Enable
+        Me.HeaderExchange.Icon = 9
         Me.HeaderExchange.LineOffset = 150
         Me.HeaderExchange.Location = New System.Drawing.Point(-3, -3)
         Me.HeaderExchange.Name = "HeaderExchange"

@@ -14,13 +14,13 @@ Public Class frmMailboxEnable
 
 
         Select Case oMailboxEnableTask.ExchangeMode
-            Case ExchangeVersion.E2000
+            Case ExchangeVersion.Exchange2000
                 Me.cboExchangeMode.SelectedIndex = 0
-            Case ExchangeVersion.E2003
+            Case ExchangeVersion.Exchange2003
                 Me.cboExchangeMode.SelectedIndex = 1
-            Case ExchangeVersion.E2007
+            Case ExchangeVersion.Exchange2007
                 Me.cboExchangeMode.SelectedIndex = 2
-            Case ExchangeVersion.E2010
+            Case ExchangeVersion.Exchange2010
                 Me.cboExchangeMode.SelectedIndex = 3
         End Select
 
@@ -38,13 +38,21 @@ Public Class frmMailboxEnable
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        Me.CommitSettings()
-        Me.Dispose()
+        Try
+            Me.CommitSettings()
+            Me.Dispose()
+        Catch exp As Exception
+            MessageBox.Show(exp.Message, "Error Committing Data", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
     End Sub
 
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
-        Me.CommitSettings()
-        Me.btnApply.Enabled = False
+        Try
+            Me.CommitSettings()
+            Me.btnApply.Enabled = False
+        Catch exp As Exception
+            MessageBox.Show(exp.Message, "Error Committing Data", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
     End Sub
 
     Private Sub CommitSettings()
@@ -85,12 +93,12 @@ Public Class frmMailboxEnable
         Me.txtExchangeStorageGroup.Enabled = True
         Me.txtExchangeAdminGroup.Enabled = True
 
-        If SelectedVersion = ExchangeVersion.E2007 Or SelectedVersion = ExchangeVersion.E2010 Then
+        If SelectedVersion = ExchangeVersion.Exchange2007 Or SelectedVersion = ExchangeVersion.Exchange2010 Then
             DisablePicker(Me.txtExchangeOrganisation)
             DisablePicker(Me.txtExchangeAdminGroup)
         End If
 
-        If SelectedVersion = ExchangeVersion.E2010 Then
+        If SelectedVersion = ExchangeVersion.Exchange2010 Then
             DisablePicker(Me.txtExchangeStorageGroup)
         End If
     End Sub

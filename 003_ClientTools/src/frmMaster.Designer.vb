@@ -162,6 +162,7 @@ Partial Class frmMaster
         '
         'tmrShowConnect
         '
+        Me.tmrShowConnect.Enabled = True
         Me.tmrShowConnect.Interval = 50
         '
         'MasterToolTip

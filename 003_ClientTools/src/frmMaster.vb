@@ -38,10 +38,13 @@ Public Class frmMaster
             AddInformation("Connected User", oXIAInformation.ConnectedUser)
 
             Dim oDll As xiacorews.DLLInformation
-            ' One row per installed DLL follows the three fixed rows. An empty list adds none.
-            For Each oDll In oXIAInformation.InstalledDLLs
-                AddInformation(oDll.DLLName, oDll.DLLVersion)
-            Next
+            ' One row per installed DLL follows the three fixed rows. An empty list adds none,
+            ' and a server that lists none sends no array at all.
+            If oXIAInformation.InstalledDLLs IsNot Nothing Then
+                For Each oDll In oXIAInformation.InstalledDLLs
+                    AddInformation(oDll.DLLName, oDll.DLLVersion)
+                Next
+            End If
 
 
         Else

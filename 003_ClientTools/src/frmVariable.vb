@@ -15,18 +15,18 @@ Public Class frmVariable
         cboVariableType.Items.Add(New ComboItem("Text", VariableType.Text))
         cboVariableType.Items.Add(New ComboItem("Password", VariableType.Password))
         cboVariableType.Items.Add(New ComboItem("Fixed List", VariableType.FixedList))
-        cboVariableType.Items.Add(New ComboItem("Editable List", VariableType.EditList))
+        cboVariableType.Items.Add(New ComboItem("Editable List", VariableType.EditableList))
         cboVariableType.Items.Add(New ComboItem("True / False", VariableType.TrueFalse))
-        cboVariableType.Items.Add(New ComboItem("Active Directory Search", VariableType.ADSearch))
+        cboVariableType.Items.Add(New ComboItem("Active Directory Search", VariableType.ActiveDirectorySearch))
 
         ' Setting the index raises SelectedIndexChanged, which sets the first enabled and visible
         ' state of the data controls.
         cboVariableType.SelectedIndex = 0
 
         cboDataType.Items.Add(New ComboItem("Any Input", VariableDataType.FreeInput))
-        cboDataType.Items.Add(New ComboItem("Letters only", VariableDataType.Alpha))
-        cboDataType.Items.Add(New ComboItem("AlphaNumeric", VariableDataType.AlphaNumeric))
-        cboDataType.Items.Add(New ComboItem("Numeric", VariableDataType.NumericOnly))
+        cboDataType.Items.Add(New ComboItem("Letters only", VariableDataType.AlphaText))
+        cboDataType.Items.Add(New ComboItem("AlphaNumeric", VariableDataType.AlphaNumericText))
+        cboDataType.Items.Add(New ComboItem("Numeric", VariableDataType.Numeric))
         cboDataType.Items.Add(New ComboItem("Custom", VariableDataType.Custom))
         cboDataType.Items.Add(New ComboItem("Email Address", VariableDataType.EmailAddress))
         cboDataType.Items.Add(New ComboItem("Upper Case Letters", VariableDataType.UpperCase))
@@ -86,13 +86,13 @@ Public Class frmVariable
             ' These indexes follow the order of the cboADSearchType items in the designer.
             ' SetVariable uses the reverse mapping, so all three must change together.
             Select Case oVariable.ADSearchType
-                Case ADSearchType.AllEnabledAccounts
+                Case ADSearchType.EnabledAccounts
                     cboADSearchType.SelectedIndex = 0
-                Case ADSearchType.AllDisabledAccounts
+                Case ADSearchType.DisabledAccounts
                     cboADSearchType.SelectedIndex = 1
-                Case ADSearchType.PasswordDoesntExpire
+                Case ADSearchType.UsersPasswordDoesntExpire
                     cboADSearchType.SelectedIndex = 2
-                Case ADSearchType.Custom
+                Case ADSearchType.CustomSearch
                     cboADSearchType.SelectedIndex = 3
             End Select
             ' Set after the search type index on purpose. Any type other than Custom clears these
@@ -269,13 +269,13 @@ Public Class frmVariable
         oVariable.RequiredField = chkRequiredField.Checked
         Select Case cboADSearchType.SelectedIndex
             Case 0
-                oVariable.ADSearchType = ADSearchType.AllEnabledAccounts
+                oVariable.ADSearchType = ADSearchType.EnabledAccounts
             Case 1
-                oVariable.ADSearchType = ADSearchType.AllDisabledAccounts
+                oVariable.ADSearchType = ADSearchType.DisabledAccounts
             Case 2
-                oVariable.ADSearchType = ADSearchType.PasswordDoesntExpire
+                oVariable.ADSearchType = ADSearchType.UsersPasswordDoesntExpire
             Case 3
-                oVariable.ADSearchType = ADSearchType.Custom
+                oVariable.ADSearchType = ADSearchType.CustomSearch
         End Select
         oVariable.ADSearchFilter = txtADSearchFilter.Text
         oVariable.ADSearchProperty = txtADPropertyName.Text
@@ -294,15 +294,15 @@ Public Class frmVariable
                     ' Custom returns before the service call and before the test result is
                     ' refreshed.
                     Exit Sub
-                Case VariableDataType.Alpha
+                Case VariableDataType.AlphaText
                     xiaVDataType = ClientTools.XIAAutomationWS.VariableDataType.AlphaText
-                Case VariableDataType.AlphaNumeric
+                Case VariableDataType.AlphaNumericText
                     xiaVDataType = ClientTools.XIAAutomationWS.VariableDataType.AlphaNumericText
                 Case VariableDataType.EmailAddress
                     xiaVDataType = ClientTools.XIAAutomationWS.VariableDataType.EmailAddress
                 Case VariableDataType.FreeInput
                     xiaVDataType = ClientTools.XIAAutomationWS.VariableDataType.FreeInput
-                Case VariableDataType.NumericOnly
+                Case VariableDataType.Numeric
                     xiaVDataType = ClientTools.XIAAutomationWS.VariableDataType.Numeric
                 Case VariableDataType.UpperCase
                     xiaVDataType = ClientTools.XIAAutomationWS.VariableDataType.UpperCase

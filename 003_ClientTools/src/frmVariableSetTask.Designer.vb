@@ -156,7 +156,7 @@ Partial Class frmVariableSetTask
         '
         Me.Header.BackColor = System.Drawing.Color.Transparent
         Me.Header.HeaderText = "Set a Variable to a new Value"
-        Me.Header.Icon = ClientTools.TabHeader.tabIcons.Local
+        Me.Header.Icon = 1
         Me.Header.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Header.LineOffset = 160
         Me.Header.Location = New System.Drawing.Point(-3, -3)

@@ -42,6 +42,7 @@ Public Class frmVariableSetTask
         iCount = 0
 
         bVarFound = False
+        cboVariableName.Items.Clear()
         ' iCount only equals the index of the item just added if the list was empty before the
         ' loop.
         For Each oVariable In CurrentProfile.AutomationVariables

@@ -25,6 +25,7 @@ Public Class frmVariableSubstringTask
         Dim i As Integer = 0
         Dim oAutomationVariable As AutomationVariable
         Dim bFound As Boolean = False
+        cboVariableName.Items.Clear()
         For Each oAutomationVariable In CurrentProfile.AutomationVariables
             cboVariableName.Items.Add("[" & oAutomationVariable.VariableName & "]")
             ' Items carry square brackets, and the stored name is compared with them, ignoring

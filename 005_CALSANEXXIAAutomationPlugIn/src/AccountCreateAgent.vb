@@ -488,7 +488,7 @@ Public Class AccountCreateAgent
         End If
 
         'tsHomeDrive
-        oValue = DetermineTSValue(oAccountConfiguration.Profile.ConnectDriveLetter, "Terminal Services Home Drive Letter")
+        oValue = DetermineTSValue(oAccountConfiguration.TerminalServicesProfile.TSConnectDrive, "Terminal Services Home Drive Letter")
         If Not oValue Is Nothing Then
             oTSUserEx.TerminalServicesHomeDrive = oValue
         End If
@@ -496,7 +496,7 @@ Public Class AccountCreateAgent
         'Decide which of ConnectDriveTo and LocalPath we should set the Terminal Services Home Directory to
         'If a drive letter has been specified, then set it to the Connect Drive To path, otherwise
         'set it to the local path if a TS local path has been specified
-        If oAccountConfiguration.Profile.ConnectDriveLetter = "" Then
+        If oAccountConfiguration.TerminalServicesProfile.TSConnectDrive = "" Then
             ' Without a drive letter, the TS home directory comes from TSLocalPath and is left
             ' alone when that is blank. With a drive letter, TSLocalPath is ignored.
             If oAccountConfiguration.TerminalServicesProfile.TSLocalPath <> "" Then

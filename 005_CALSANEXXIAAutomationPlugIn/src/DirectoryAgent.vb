@@ -426,9 +426,8 @@ Public Class DirectoryAgent
         ' Translate throws when the name cannot be resolved. That failure surfaces as "Could not
         ' create Share".
         Dim sid As SecurityIdentifier = acct.Translate(GetType(SecurityIdentifier))
-        ' VB array bounds are inclusive, so the array holds BinaryLength + 1 bytes; a 28-byte SID
-        ' gives 29. SidLength records the real length.
-        Dim b(sid.BinaryLength) As Byte
+        ' VB array bounds are inclusive, so the upper bound is BinaryLength - 1
+        Dim b(sid.BinaryLength - 1) As Byte
         sid.GetBinaryForm(b, 0)
 
         Dim ot As New ManagementClass(oScope, New ManagementPath("Win32_Trustee"), Nothing)

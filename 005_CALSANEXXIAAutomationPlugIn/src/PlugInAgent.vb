@@ -37,6 +37,7 @@ Public Class PlugInAgent
 
             ' Store the PlugIn Properties 
             Me.oPlugInTask = oPlugInTask
+            oPlugIn = Nothing
 
             Me.TraceEvent("Starting PlugIn Agent...")
 

@@ -169,8 +169,7 @@ Public Class VariableAnswerCollection
         Add("$XIAServiceAccount", System.Security.Principal.WindowsIdentity.GetCurrent().Name)
 
         Add("$AutomationDate", Format(Now, "dd MMMM yyyy"))
-        ' hh is the 12-hour clock without AM/PM, so 14:05:09 gives 02:05:09.
-        Add("$AutomationTime", Format(Now, "hh:mm:ss"))
+        Add("$AutomationTime", Format(Now, "HH:mm:ss"))
         ' The short and long forms follow the current thread culture.
         Add("$AutomationDateShort", Now.ToShortDateString)
         Add("$AutomationTimeShort", Now.ToShortTimeString)

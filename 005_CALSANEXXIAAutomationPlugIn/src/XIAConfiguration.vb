@@ -179,9 +179,8 @@ End Class
     Public Sub UpdateWebConfig()
         Try
 
-            ' Commit Web.Config Changes (only what changed: Mono writes every inherited section in
-            ' Full mode, with values it then refuses when the site starts again)
-            oConfiguration.Save(ConfigurationSaveMode.Modified)
+            ' Commit Web.Config Changes
+            oConfiguration.Save(ConfigurationSaveMode.Full)
 
             ' Now refresh sections
             ConfigurationManager.RefreshSection("appSettings")

@@ -175,9 +175,8 @@ Public Class XIACore
         Try
             ' Copy existing file
             IO.Directory.CreateDirectory(Server.MapPath("~/app_data") & "\configuration-archive")
-            ' The "hh" pattern is a 12-hour clock with no AM/PM marker. The copy below overwrites
-            ' an archive of the same name.
-            Dim sArchiveFile As String = Server.MapPath("~/app_data") & "\configuration-archive\" & "automation-config" & Now.ToString("yyyyMMddhhmmss") & ".xml"
+            ' The copy below overwrites an archive of the same name.
+            Dim sArchiveFile As String = Server.MapPath("~/app_data") & "\configuration-archive\" & "automation-config" & Now.ToString("yyyyMMddHHmmss") & ".xml"
             ' Copy the file
             IO.File.Copy(sAutomationFile, sArchiveFile, True)
 

@@ -20,21 +20,40 @@ Friend Class Ui
     Public ReadOnly Seen As New List(Of String)
     Public Failure As Exception
 
+    Private Shared oWork As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private Shared oThread As Thread
+
+    ''' <summary>
+    ''' Runs the test body on the one thread that all these tests share, as the program runs on
+    ''' one (its log file and default form instances belong to that thread)
+    ''' </summary>
     Public Shared Sub Run(ByVal oBody As Action(Of Ui))
+        SyncLock oWork
+            If oThread Is Nothing Then
+                oThread = New Thread(Sub()
+                                         For Each oItem As Action In oWork.GetConsumingEnumerable()
+                                             oItem()
+                                         Next
+                                     End Sub)
+                oThread.IsBackground = True
+                oThread.SetApartmentState(ApartmentState.STA)
+                oThread.Start()
+            End If
+        End SyncLock
         Dim oError As Exception = Nothing
-        Dim oThread As New Thread(Sub()
-                                      Using oUi As New Ui
-                                          Try
-                                              oBody(oUi)
-                                          Catch ex As Exception
-                                              oError = ex
-                                          End Try
-                                          If oError Is Nothing Then oError = oUi.Failure
-                                      End Using
-                                  End Sub)
-        oThread.SetApartmentState(ApartmentState.STA)
-        oThread.Start()
-        If Not oThread.Join(120000) Then Throw New TimeoutException("The test did not finish")
+        Dim oDone As New ManualResetEvent(False)
+        oWork.Add(Sub()
+                      Using oUi As New Ui
+                          Try
+                              oBody(oUi)
+                          Catch ex As Exception
+                              oError = ex
+                          End Try
+                          If oError Is Nothing Then oError = oUi.Failure
+                      End Using
+                      oDone.Set()
+                  End Sub)
+        If Not oDone.WaitOne(120000) Then Throw New TimeoutException("The test did not finish")
         If oError IsNot Nothing Then Throw New Exception(oError.ToString, oError)
     End Sub
 

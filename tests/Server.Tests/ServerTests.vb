@@ -19,6 +19,12 @@ Public Class RunningServer
         If Not Output.Contains("XIA Server: ") Then Throw New ApplicationException("The server did not start: " & Output)
     End Sub
 
+    Public Sub Restart()
+        Script("stop-server.sh")
+        Dim Output As String = Script("start-server.sh")
+        If Not Output.Contains("XIA Server: ") Then Throw New ApplicationException("The server did not start again: " & Output)
+    End Sub
+
     Public ReadOnly Property SitePath As String
         Get
             Return Path.Combine(RunPath, "site")
@@ -113,6 +119,8 @@ Public Class ServerTests
         Server.XIACore.SET_XIAServerConfiguration(Configuration)
 
         Assert.Contains("key=""XIADescription"" value=""Head Office""", File.ReadAllText(Path.Combine(Server.SitePath, "web.config")))
+        ' The site starts again with the web.config it wrote
+        Server.Restart()
         Configuration = Server.XIACore.GET_XIAServerConfiguration
         Assert.Equal("Head Office", Configuration.XIAGeneralSettings.XIADescription)
         Assert.Equal(2526, Configuration.XIAGeneralSettings.MailServerPort)
