@@ -23,10 +23,11 @@ export MONO_IOMAP=all
 [ -f "$EXCHANGE" ] || dotnet build "$ROOT/stubs/Exchange/ExchangeStandIn.vbproj"
 
 # The site: bin/, web.config, webservice/*.asmx, app_data/
-mkdir -p "$SITE/bin" "$SITE/webservice" "$SITE/app_data"
+mkdir -p "$SITE/bin" "$SITE/webservice" "$SITE/app_data/audit"
 cp "$BIN"/*.dll "$SIGNIN" "$SITE/bin/"
 [ -f "$SITE/web.config" ] || cp "$SRC/web.config" "$SITE/web.config"
 cp "$SRC"/webservice/*.asmx "$SITE/webservice/"
+cp -r "$SRC/css" "$SRC/images" "$SITE/"
 # the menu links webservice/XIAAutomation.asmx, the client webservice/xiaautomation.asmx
 cp "$SRC/webservice/xiaautomation.asmx" "$SITE/webservice/XIAAutomation.asmx"
 

@@ -4,9 +4,10 @@ Partial Public Class frmAutomationProfiles
 
     'Force the user to save there changes when closing
     Private Sub frmAutomationProfiles_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' After a failed load there is nothing of the user's to save.
+        ' After a failed load there is nothing of the user's to save. The form is disposed once
+        ' closed, so the next opening loads afresh.
         If bLoadFailed Then
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Dispose))
             Exit Sub
         End If
         'Message Box Check

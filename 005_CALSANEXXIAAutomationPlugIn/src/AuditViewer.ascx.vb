@@ -18,7 +18,7 @@ Partial Class controls_AuditViewer_AuditViewer
     ''' <remarks></remarks>
     Protected ReadOnly Property Profile() As System.Web.Profile.DefaultProfile
         Get
-            Return CType(Context.Profile, Web.Profile.DefaultProfile)
+            Return CType(Context.Profile, System.Web.Profile.DefaultProfile)
         End Get
     End Property
 
@@ -306,7 +306,7 @@ Partial Class controls_AuditViewer_AuditViewer
 
     Private Function IsInsideAuditDirectory(ByVal path As String) As Boolean
         Try
-            Dim basePath As String = IO.Path.GetFullPath(AuditDirectory).TrimEnd("\"c) & "\"
+            Dim basePath As String = IO.Path.GetFullPath(AuditDirectory).TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
             Return IO.Path.GetFullPath(path).StartsWith(basePath, StringComparison.OrdinalIgnoreCase)
         Catch ex As Exception
             Return False

@@ -218,7 +218,7 @@ Partial Public Class AutomationForm
                     If Not oVariable.HiddenVariable Then
 
                         Select Case oVariable.VariableType
-                            Case VariableType.Lookup, VariableType.Regex
+                            Case VariableType.FixedList, VariableType.EditableList
 
                                 Dim oXiaCombo As New XIACombo(oVariable.VariableDisplayName)
 
@@ -226,7 +226,7 @@ Partial Public Class AutomationForm
                                 oXiaCombo.ID = oVariable.VariableName
                                 ' Regex combos accept typed entries; Lookup combos only offer the
                                 ' listed values.
-                                oXiaCombo.EnableEdit = (oVariable.VariableType = VariableType.Regex)
+                                oXiaCombo.EnableEdit = (oVariable.VariableType = VariableType.EditableList)
                                 oXiaCombo.HelpText = oVariable.VariableHelpText
                                 oXiaCombo.Width = New Unit(305, UnitType.Pixel)
 
@@ -244,7 +244,7 @@ Partial Public Class AutomationForm
                                 'hopefully everything's assembled!
                                 panelControls.Controls.Add(oXiaCombo)
 
-                            Case VariableType.String, VariableType.Password
+                            Case VariableType.Text, VariableType.Password
                                 Dim oTextBox As New CALSANEX.XIA.Web.Controls.ValidatedTextBox(oVariable.VariableDisplayName)
 
                                 ' btnNext_Click finds this control by ID, so VariableName must be
@@ -272,7 +272,7 @@ Partial Public Class AutomationForm
                                     FocusControl(oTextBox.InnerClientID)
                                 End If
 
-                            Case VariableType.Boolean
+                            Case VariableType.TrueFalse
 
                                 Dim oBoolean As New BooleanControl(oVariable.VariableDisplayName, 300)
                                 oBoolean.ID = oVariable.VariableName
@@ -281,11 +281,11 @@ Partial Public Class AutomationForm
 
                                 panelControls.Controls.Add(oBoolean)
 
-                            Case VariableType.ADQuery
+                            Case VariableType.ActiveDirectorySearch
                                 Dim oXiaCombo As New XIACombo(oVariable.VariableDisplayName)
 
                                 oXiaCombo.ID = oVariable.VariableName
-                                oXiaCombo.EnableEdit = (oVariable.VariableType = VariableType.Regex)
+                                oXiaCombo.EnableEdit = (oVariable.VariableType = VariableType.EditableList)
                                 oXiaCombo.HelpText = oVariable.VariableHelpText
                                 oXiaCombo.Width = New Unit(305, UnitType.Pixel)
 

@@ -45,9 +45,9 @@ Public Class AutomationFormCSV
 #End Region
 
 #Region "Properties"
-    Protected ReadOnly Property Profile() As Web.Profile.DefaultProfile
+    Protected ReadOnly Property Profile() As System.Web.Profile.DefaultProfile
         Get
-            Return CType(MyBase.Context.Profile, Web.Profile.DefaultProfile)
+            Return CType(MyBase.Context.Profile, System.Web.Profile.DefaultProfile)
         End Get
     End Property
 

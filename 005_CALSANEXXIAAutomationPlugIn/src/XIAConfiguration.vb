@@ -63,7 +63,7 @@ End Class
 ''' -----------------------------------------------------------------------------
 <Serializable()> Public Class XIAServerConfiguration
 
-    Private oConfiguration As Configuration
+    Private oConfiguration As System.Configuration.Configuration
 
     Public XIAGeneralSettings As New XIAGeneralSettings
 

@@ -11,6 +11,7 @@ Friend Class Ui
     Private Class Answer
         Public Matches As Func(Of Form, Boolean)
         Public Act As Action(Of Form)
+        Public Always As Boolean
     End Class
 
     Private ReadOnly oAnswers As New List(Of Answer)
@@ -49,7 +50,7 @@ Friend Class Ui
                           Catch ex As Exception
                               oError = ex
                           End Try
-                          If oError Is Nothing Then oError = oUi.Failure
+                          If oUi.Failure IsNot Nothing Then oError = oUi.Failure
                       End Using
                       oDone.Set()
                   End Sub)
@@ -81,14 +82,19 @@ Friend Class Ui
         OnDialog(sTitle, Sub(f) f.DialogResult = oResult)
     End Sub
 
+    ''' <summary>Presses a button on every message box with this title, however many open</summary>
+    Public Sub Dismiss(ByVal sTitle As String, ByVal oResult As DialogResult)
+        oAnswers.Add(New Answer With {.Matches = Function(f) f.Text = sTitle, .Act = Sub(f) f.DialogResult = oResult, .Always = True})
+    End Sub
+
     Public ReadOnly Property AllAnswered() As Boolean
         Get
-            Return oAnswers.Count = 0
+            Return oAnswers.TrueForAll(Function(a) a.Always)
         End Get
     End Property
 
     ''' <summary>Lets the program run until the condition holds</summary>
-    Public Sub Until(ByVal oCondition As Func(Of Boolean), Optional ByVal iSeconds As Integer = 20)
+    Public Sub Until(ByVal oCondition As Func(Of Boolean), Optional ByVal iSeconds As Integer = 10)
         Dim dEnd As DateTime = DateTime.Now.AddSeconds(iSeconds)
         While Not oCondition()
             If DateTime.Now > dEnd Then Throw New TimeoutException("Waited in vain; dialogs seen: " & String.Join(", ", Seen.ToArray))
@@ -97,39 +103,60 @@ Friend Class Ui
         End While
     End Sub
 
+    Private ReadOnly oAnswered As New HashSet(Of Form)
+
     Private Sub oTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles oTimer.Tick
-        Dim oForms As New List(Of Form)
+        Dim oOpen As New List(Of Form)
         For Each f As Form In Application.OpenForms
-            oForms.Add(f)
+            If Not f.IsDisposed AndAlso f.Visible AndAlso f.Modal Then oOpen.Add(f)
         Next
-        For Each f As Form In oForms
-            If f.IsDisposed OrElse Not f.Visible OrElse Not f.Modal Then Continue For
+        ' A dialog that has closed is forgotten, so the same form shown again counts anew
+        For Each f As Form In New List(Of Form)(oFirstSeen.Keys)
+            If Not oOpen.Contains(f) Then oFirstSeen.Remove(f) : oAnswered.Remove(f)
+        Next
+        For Each f As Form In oOpen
             If Not oFirstSeen.ContainsKey(f) Then
                 oFirstSeen(f) = DateTime.Now
                 Seen.Add(f.Text)
-                Continue For
             End If
-            ' Acts once the dialog has settled (its Shown handlers have run)
-            If DateTime.Now < oFirstSeen(f).AddMilliseconds(150) Then Continue For
-            Dim oAnswer As Answer = oAnswers.Find(Function(a) a.Matches(f))
-            If oAnswer Is Nothing Then
-                ' A dialog nobody expected: close it, so the test fails instead of hanging
-                If DateTime.Now > oFirstSeen(f).AddSeconds(5) Then
-                    If Failure Is Nothing Then Failure = New Exception("Unexpected dialog: " & f.Text)
-                    f.DialogResult = DialogResult.Cancel
-                End If
-                Continue For
-            End If
-            oAnswers.Remove(oAnswer)
-            oFirstSeen.Remove(f)
-            Try
-                oAnswer.Act(f)
-            Catch ex As Exception
-                If Failure Is Nothing Then Failure = ex
-                f.DialogResult = DialogResult.Cancel
-            End Try
-            Exit For
         Next
+        If oOpen.Count = 0 Then Exit Sub
+        ' Only the dialog on top, the one opened last, can take input
+        Dim oTop As Form = oOpen(0)
+        For Each f As Form In oOpen
+            If oFirstSeen(f) > oFirstSeen(oTop) Then oTop = f
+        Next
+        ' Acts once the dialog has settled (its Shown handlers have run)
+        If oAnswered.Contains(oTop) AndAlso DateTime.Now > oFirstSeen(oTop).AddSeconds(6) Then
+            ' Answered but still open: close it, so the test fails instead of hanging
+            If Failure Is Nothing Then Failure = New Exception("The answer did not close: " & oTop.Text)
+            oTop.DialogResult = DialogResult.Cancel
+            oTop.Close()
+        End If
+        If oAnswered.Contains(oTop) OrElse DateTime.Now < oFirstSeen(oTop).AddMilliseconds(150) Then Exit Sub
+        Dim oAnswer As Answer = oAnswers.Find(Function(a) a.Matches(oTop))
+        If oAnswer Is Nothing Then
+            ' A dialog nobody expected: close it, so the test fails instead of hanging
+            If DateTime.Now > oFirstSeen(oTop).AddSeconds(3) Then
+                If Failure Is Nothing Then Failure = New Exception("Unexpected dialog: " & oTop.Text)
+                oTop.DialogResult = DialogResult.Cancel
+            End If
+            Exit Sub
+        End If
+        If Not oAnswer.Always Then oAnswers.Remove(oAnswer)
+        oAnswered.Add(oTop)
+        ' Acts after this tick returns: a dialog that the answer opens in turn is answered by
+        ' later ticks
+        oTop.BeginInvoke(New MethodInvoker(Sub()
+                                               Try
+                                                   oAnswer.Act(oTop)
+                                                   ' Closed: the same form may be shown again before the next tick
+                                                   If Not oTop.Visible Then oFirstSeen.Remove(oTop) : oAnswered.Remove(oTop)
+                                               Catch ex As Exception
+                                                   If Failure Is Nothing Then Failure = ex
+                                                   oTop.DialogResult = DialogResult.Cancel
+                                               End Try
+                                           End Sub))
     End Sub
 
     ''' <summary>Types a path into a file dialog and presses its Open or Save button</summary>
@@ -151,6 +178,6 @@ Friend Class Ui
 
     Public Sub Dispose() Implements IDisposable.Dispose
         oTimer.Dispose()
-        If Failure Is Nothing AndAlso oAnswers.Count <> 0 Then Failure = New Exception(oAnswers.Count & " expected dialog(s) never opened; seen: " & String.Join(", ", Seen.ToArray))
+        If Failure Is Nothing AndAlso Not AllAnswered Then Failure = New Exception(oAnswers.Count & " expected dialog(s) never opened; seen: " & String.Join(", ", Seen.ToArray))
     End Sub
 End Class

@@ -7,7 +7,7 @@ Imports CALSANEX.XIA.Automation
 Namespace Global.ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class controls_automationform_automationform_ascx
-    Inherits CALSANEX.XIA.Web.Controls.AutomationForm
+    Inherits AutomationForm
 
     ''' <summary>
     ''' The string resource is read only on the first construction and then shared by every later

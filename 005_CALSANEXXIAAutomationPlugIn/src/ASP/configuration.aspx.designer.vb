@@ -10,7 +10,7 @@ Namespace Global.ASP
 
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class configuration_aspx
-        Inherits Global.configuration
+        Inherits configuration
 
         Private Shared initialized As Boolean
         Private Shared stringResource As Object

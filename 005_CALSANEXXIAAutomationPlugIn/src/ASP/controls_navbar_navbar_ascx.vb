@@ -6,7 +6,7 @@ Namespace Global.ASP
 
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class controls_navbar_navbar_ascx
-        Inherits Global.NavBar
+        Inherits NavBar
 
         Private Shared initialized As Boolean
 

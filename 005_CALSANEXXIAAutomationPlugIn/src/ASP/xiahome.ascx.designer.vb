@@ -9,7 +9,7 @@ Namespace Global.ASP
 
     <System.Runtime.CompilerServices.CompilerGlobalScope()> _
     Public Class controls_xiahome_xiahome_ascx
-        Inherits Global.XIAHome
+        Inherits XIAHome
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
