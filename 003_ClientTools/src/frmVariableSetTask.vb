@@ -43,8 +43,7 @@ Public Class frmVariableSetTask
 
         bVarFound = False
         cboVariableName.Items.Clear()
-        ' iCount only equals the index of the item just added if the list was empty before the
-        ' loop.
+        ' The list is emptied first, so iCount is the index of the item just added.
         For Each oVariable In CurrentProfile.AutomationVariables
             cboVariableName.Items.Add("[" & oVariable.VariableName & "]")
             ' Names are matched case-insensitively and with the square brackets that the stored

@@ -4,6 +4,7 @@ Imports Xunit
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class ClientToolsTests
+    Implements IClassFixture(Of XiaServerStop)
 
     ''' <summary>An in-memory configuration with one profile holding two variables and a task that uses one</summary>
     Private Shared Function SampleConfiguration() As AutomationConfiguration
@@ -16,7 +17,7 @@ Public Class ClientToolsTests
     End Function
 
     ''' <summary>The profile editor as the main window opens it, loading the configuration from the server</summary>
-    Private Shared Function OpenEditor(ByVal oServer As FakeXiaServer) As frmAutomationProfiles
+    Private Shared Function OpenEditor(ByVal oServer As XiaServerSite) As frmAutomationProfiles
         oServer.Connect()
         Dim oEditor As frmAutomationProfiles = Global.ClientTools.My.MyProject.Forms.frmAutomationProfiles
         oEditor.Show()
@@ -24,9 +25,9 @@ Public Class ClientToolsTests
     End Function
 
     ''' <summary>Opens the profile editor on the configuration, runs the body and closes the editor</summary>
-    Private Shared Sub WithEditor(ByVal oConfig As AutomationConfiguration, ByVal oBody As Action(Of Ui, frmAutomationProfiles, FakeXiaServer))
+    Private Shared Sub WithEditor(ByVal oConfig As AutomationConfiguration, ByVal oBody As Action(Of Ui, frmAutomationProfiles, XiaServerSite))
         Ui.Run(Sub(oUi)
-                   Using oServer As New FakeXiaServer(oConfig.ReturnConfigurationXML)
+                   Using oServer As New XiaServerSite(oConfig.ReturnConfigurationXML)
                        Dim oEditor As frmAutomationProfiles = OpenEditor(oServer)
                        Try
                            oBody(oUi, oEditor, oServer)
@@ -341,7 +342,7 @@ Public Class ClientToolsTests
                                               oUi.Until(Function() oUi.AllAnswered)
                                               Assert.NotNull(Profile)
                                               Assert.Equal("New Starter", oEditor.tvAutomationProfiles.Nodes(0).Nodes(0).Text)
-                                              Assert.Equal(1, oServer.SetCount)
+                                              Assert.True(oServer.Saved)
                                               Assert.NotNull(AutomationConfiguration.LoadFromXML(oServer.ConfigurationXML).AutomationProfiles.FindByName("New Starter"))
                                           End Sub)
         IO.File.Delete(sPath)
@@ -355,7 +356,7 @@ Public Class ClientToolsTests
                                               oUi.Until(Function() oUi.AllAnswered)
                                               Assert.Equal(0, modMaster.oConfiguration.AutomationProfiles.Count)
                                               Assert.Equal(0, oEditor.tvAutomationProfiles.Nodes(0).Nodes.Count)
-                                              Assert.Equal(0, oServer.SetCount)
+                                              Assert.False(oServer.Saved)
                                           End Sub)
     End Sub
 

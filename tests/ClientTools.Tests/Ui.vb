@@ -32,6 +32,8 @@ Friend Class Ui
         SyncLock oWork
             If oThread Is Nothing Then
                 oThread = New Thread(Sub()
+                                         ' The program's log gets a file of its own: other test hosts log to the default one
+                                         Global.ClientTools.My.MyProject.Application.Log.DefaultFileLogWriter.BaseFileName = "ClientTools.Tests"
                                          For Each oItem As Action In oWork.GetConsumingEnumerable()
                                              oItem()
                                          Next

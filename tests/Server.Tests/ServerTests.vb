@@ -60,6 +60,9 @@ Public Class RunningServer
         CType(Config.SelectSingleNode("/configuration/appSettings/add[@key='SignInUserName']"), XmlElement).SetAttribute("value", UserName)
         CType(Config.SelectSingleNode("/configuration/appSettings/add[@key='SignInIsAdministrator']"), XmlElement).SetAttribute("value", Administrator.ToString.ToLower)
         Config.Save(Path.Combine(SitePath, "web.config"))
+        ' Under fastcgi-mono-server4 a request that comes while Mono reloads the site for the change
+        ' can hang it for good: start the site anew instead
+        Restart()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
