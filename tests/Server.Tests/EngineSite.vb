@@ -29,10 +29,10 @@ Public Class EngineSite
             File.Copy(Dll, Path.Combine(SitePath, "bin", Path.GetFileName(Dll)))
         Next
         ' The plug-in is built by its own project, against XIAServer.dll
-        File.Copy(Path.Combine(RepoRoot, "tests", "SamplePlugIn", "bin", New DirectoryInfo(Bin).Parent.Name, "net48", "SamplePlugIn.dll"), Path.Combine(SitePath, "app_data", "plugins", "SamplePlugIn.dll"))
+        File.Copy(Path.Combine(RunningServer.RepoRoot, "tests", "SamplePlugIn", "bin", New DirectoryInfo(Bin).Parent.Name, "net48", "SamplePlugIn.dll"), Path.Combine(SitePath, "app_data", "plugins", "SamplePlugIn.dll"))
 
-        Dim SmtpPort As Integer = FreePort(), ExchangePort As Integer = FreePort()
-        Dim Config As String = File.ReadAllText(Path.Combine(RepoRoot, "005_CALSANEXXIAAutomationPlugIn", "src", "web.config"))
+        Dim SmtpPort As Integer = RunningServer.FreePort(), ExchangePort As Integer = RunningServer.FreePort()
+        Dim Config As String = File.ReadAllText(Path.Combine(RunningServer.RepoRoot, "005_CALSANEXXIAAutomationPlugIn", "src", "web.config"))
         Config = Config.Replace("key=""MailServerPort"" value=""2525""", "key=""MailServerPort"" value=""" & SmtpPort & """")
         Config = Config.Replace("http://127.0.0.1:8091/", "http://127.0.0.1:" & ExchangePort & "/")
         File.WriteAllText(Path.Combine(SitePath, "web.config"), Config)
@@ -44,23 +44,6 @@ Public Class EngineSite
 
         Runner = CType(ApplicationHost.CreateApplicationHost(GetType(EngineRunner), "/", SitePath), EngineRunner)
     End Sub
-
-    Public Shared ReadOnly Property RepoRoot As String
-        Get
-            Dim Folder As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-            Do Until File.Exists(Path.Combine(Folder.FullName, "XIA.sln"))
-                Folder = Folder.Parent
-            Loop
-            Return Folder.FullName
-        End Get
-    End Property
-
-    Public Shared Function FreePort() As Integer
-        Dim Listener As New TcpListener(IPAddress.Loopback, 0)
-        Listener.Start()
-        FreePort = CType(Listener.LocalEndpoint, IPEndPoint).Port
-        Listener.Stop()
-    End Function
 
     Public Shared Sub WaitForPort(ByVal Port As Integer)
         For i As Integer = 1 To 100
