@@ -99,22 +99,6 @@ Public Class PagesTests
     End Sub
 
     <Fact>
-    Public Sub ConfigurationShowsAndSavesTheServerSettings()
-        Browser.Get("configuration.aspx")
-        Assert.Equal("XIA Automation Server", Browser.Text("txtXIADescription"))
-        Assert.Contains("<input type=""text"" value=""2525"" maxlength=""5"" name=""txtMailServerPort""", Browser.Page)
-
-        Browser.PostBack("configuration.aspx", "", "", "txtXIADescription", "Pages test server", "txtMailServer", "127.0.0.1",
-                         "txtMailServerPort", "2600", "txtMailFrom", "pages@example.test", "btnSave", " Save ")
-        Assert.Equal(HttpStatusCode.Found, Browser.Response.StatusCode)
-        Dim Config As New XmlDocument
-        Config.Load(Path.Combine(Site.SitePath, "web.config"))
-        Assert.Equal("Pages test server", Config.SelectSingleNode("/configuration/appSettings/add[@key='XIADescription']/@value").Value)
-        Assert.Equal("2600", Config.SelectSingleNode("/configuration/appSettings/add[@key='MailServerPort']/@value").Value)
-        Assert.Equal("pages@example.test", Config.SelectSingleNode("/configuration/appSettings/add[@key='MailServerFrom']/@value").Value)
-    End Sub
-
-    <Fact>
     Public Sub ConfigurationShowsTheLicenceStatusAndRefusesAnUnsignedLicence()
         Browser.Get("configuration.aspx?tab=licensing")
         Assert.Equal("False", Browser.Text("lblLicenceStatus"))
@@ -136,6 +120,39 @@ Public Class PagesTests
         Assert.Matches("Server Version</td><td>\d+\.\d+\.\d+\.\d+", About)
         Assert.Matches("Calsanex.XIA.Automation</td><td>\d+\.\d+\.\d+\.\d+", About)
         Assert.Contains("XIA\administrator", About)
+    End Sub
+
+End Class
+
+''' <summary>
+''' The configuration page's save, on a site of its own: Mono reloads the site when it writes its
+''' web.config, and a request to the other tests' site during that reload would be lost
+''' </summary>
+Public Class ConfigurationSaveTests
+    Implements IClassFixture(Of PagesSite)
+
+    Private ReadOnly Site As PagesSite
+    Private ReadOnly Browser As Browser
+
+    Public Sub New(ByVal Site As PagesSite)
+        Me.Site = Site
+        Browser = New Browser(Site.Address)
+    End Sub
+
+    <Fact>
+    Public Sub ConfigurationShowsAndSavesTheServerSettings()
+        Browser.Get("configuration.aspx")
+        Assert.Equal("XIA Automation Server", Browser.Text("txtXIADescription"))
+        Assert.Contains("<input type=""text"" value=""2525"" maxlength=""5"" name=""txtMailServerPort""", Browser.Page)
+
+        Browser.PostBack("configuration.aspx", "", "", "txtXIADescription", "Pages test server", "txtMailServer", "127.0.0.1",
+                         "txtMailServerPort", "2600", "txtMailFrom", "pages@example.test", "btnSave", " Save ")
+        Assert.Equal(HttpStatusCode.Found, Browser.Response.StatusCode)
+        Dim Config As New XmlDocument
+        Config.Load(Path.Combine(Site.SitePath, "web.config"))
+        Assert.Equal("Pages test server", Config.SelectSingleNode("/configuration/appSettings/add[@key='XIADescription']/@value").Value)
+        Assert.Equal("2600", Config.SelectSingleNode("/configuration/appSettings/add[@key='MailServerPort']/@value").Value)
+        Assert.Equal("pages@example.test", Config.SelectSingleNode("/configuration/appSettings/add[@key='MailServerFrom']/@value").Value)
     End Sub
 
 End Class
