@@ -4,8 +4,12 @@ set -u
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
 if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :99 -screen 0 1024x768x24 -nolisten tcp >/dev/null 2>&1 &
-  XVFB=$!; export DISPLAY=:99
+  # a free display; Xvfb writes its number once it is ready
+  DISPLAYFILE=$(mktemp)
+  Xvfb -displayfd 3 -screen 0 1024x768x24 -nolisten tcp 3>"$DISPLAYFILE" >/dev/null 2>&1 &
+  XVFB=$!
+  for i in $(seq 100); do [ -s "$DISPLAYFILE" ] && break; sleep 0.1; done
+  export DISPLAY=:$(cat "$DISPLAYFILE"); rm -f "$DISPLAYFILE"
 fi
 dotnet build XIA.sln || exit 1
 rm -rf TestResults
