@@ -30,6 +30,15 @@ Public Class RunningServer
     End Function
 
     Public Sub New()
+        Me.New(Nothing)
+    End Sub
+
+    ''' <summary>Serves the site starting from the web.config given (Nothing: the script's copy of 005's)</summary>
+    Protected Sub New(ByVal WebConfig As String)
+        If WebConfig IsNot Nothing Then
+            Directory.CreateDirectory(SitePath)
+            File.WriteAllText(Path.Combine(SitePath, "web.config"), WebConfig)
+        End If
         Dim Output As String = Script("start-server.sh")
         If Not Output.Contains("XIA Server: ") Then Throw New ApplicationException("The server did not start: " & Output)
     End Sub
