@@ -4,9 +4,10 @@ set -u
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
 if [ -z "${DISPLAY:-}" ]; then
-  # a free display; Xvfb writes its number once it is ready
+  # a free display; Xvfb writes its number once it is ready. -noreset: without it the server
+  # resets when its last client leaves, and refuses a test process that connects meanwhile
   DISPLAYFILE=$(mktemp)
-  Xvfb -displayfd 3 -screen 0 1024x768x24 -nolisten tcp 3>"$DISPLAYFILE" >/dev/null 2>&1 &
+  Xvfb -displayfd 3 -screen 0 1024x768x24 -nolisten tcp -noreset 3>"$DISPLAYFILE" >/dev/null 2>&1 &
   XVFB=$!
   for i in $(seq 100); do [ -s "$DISPLAYFILE" ] && break; sleep 0.1; done
   export DISPLAY=:$(cat "$DISPLAYFILE"); rm -f "$DISPLAYFILE"
