@@ -110,28 +110,12 @@ Public Class ClientEvent
     Public Property EventHandler As String = ""
 End Class
 
-''' <summary>An item of a menu, navbar or tab strip</summary>
-Public Class NavigationNode
+''' <summary>A control that keeps the attributes of its markup that it has no property for</summary>
+Public MustInherit Class AttributeControl
     Inherits Control
     Implements IAttributeAccessor
 
     Private ReadOnly Values As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
-    Private ReadOnly _Look As New ItemLook
-
-    Public Property Text As String = ""
-    Public Property LookId As String = ""
-    Public Property SelectedLookId As String = ""
-    Public Property ServerTemplateId As String = ""
-    Public Property ClientSideCommand As String = ""
-    Public Property AutoPostBackOnSelect As Boolean
-    Public Property Expanded As Boolean
-
-    ''' <summary>The item's own look settings</summary>
-    Public ReadOnly Property Look As ItemLook
-        Get
-            Return _Look
-        End Get
-    End Property
 
     Public Function GetAttribute(ByVal key As String) As String Implements IAttributeAccessor.GetAttribute
         Dim Value As String = Nothing
@@ -146,6 +130,28 @@ Public Class NavigationNode
     Friend ReadOnly Property AttributeValues As Dictionary(Of String, String)
         Get
             Return Values
+        End Get
+    End Property
+End Class
+
+''' <summary>An item of a menu, navbar or tab strip</summary>
+Public Class NavigationNode
+    Inherits AttributeControl
+
+    Private ReadOnly _Look As New ItemLook
+
+    Public Property Text As String = ""
+    Public Property LookId As String = ""
+    Public Property SelectedLookId As String = ""
+    Public Property ServerTemplateId As String = ""
+    Public Property ClientSideCommand As String = ""
+    Public Property AutoPostBackOnSelect As Boolean
+    Public Property Expanded As Boolean
+
+    ''' <summary>The item's own look settings</summary>
+    Public ReadOnly Property Look As ItemLook
+        Get
+            Return _Look
         End Get
     End Property
 

@@ -47,10 +47,7 @@ Public Class SplitterPaneGroup
 End Class
 
 Public Class SplitterPane
-    Inherits Control
-    Implements IAttributeAccessor
-
-    Private ReadOnly Values As New Dictionary(Of String, String)
+    Inherits AttributeControl
 
     Public Property PaneContentId As String = ""
     Public Property CssClass As String = ""
@@ -59,16 +56,6 @@ Public Class SplitterPane
     Public Property MinHeight As Integer
     Public Property AllowScrolling As Boolean
     Public Property Panes As SplitterPaneGroup
-
-    Public Function GetAttribute(ByVal key As String) As String Implements IAttributeAccessor.GetAttribute
-        Dim Value As String = Nothing
-        Values.TryGetValue(key, Value)
-        Return Value
-    End Function
-
-    Public Sub SetAttribute(ByVal key As String, ByVal value As String) Implements IAttributeAccessor.SetAttribute
-        Values(key) = value
-    End Sub
 End Class
 
 Public Class SplitterPaneCollection
@@ -77,24 +64,11 @@ End Class
 
 ''' <summary>The content that a pane names by PaneContentId</summary>
 Public Class SplitterPaneContent
-    Inherits Control
-    Implements IAttributeAccessor
-
-    Private ReadOnly Values As New Dictionary(Of String, String)
-
-    Public Function GetAttribute(ByVal key As String) As String Implements IAttributeAccessor.GetAttribute
-        Dim Value As String = Nothing
-        Values.TryGetValue(key, Value)
-        Return Value
-    End Function
-
-    Public Sub SetAttribute(ByVal key As String, ByVal value As String) Implements IAttributeAccessor.SetAttribute
-        Values(key) = value
-    End Sub
+    Inherits AttributeControl
 
     Protected Overrides Sub Render(ByVal writer As HtmlTextWriter)
         writer.Write("<div id=""{0}""", ClientID)
-        For Each Pair As KeyValuePair(Of String, String) In Values
+        For Each Pair As KeyValuePair(Of String, String) In AttributeValues
             writer.Write(" {0}=""{1}""", Pair.Key, HttpUtility.HtmlAttributeEncode(Pair.Value))
         Next
         writer.Write(">")
