@@ -151,21 +151,24 @@ Public Class AutomationConfiguration
         Me.ConfigurationDate = DateTime.Now.ToString
         ' An existing file at FilePath is overwritten.
         Dim myWriter As New StreamWriter(FilePath)
-        Dim xmlWriter As XmlWriter
-        Dim xmlSerializer As XmlSerializer
-        'Define the settings for the XML 
-        Dim xmlSettings As New XmlWriterSettings()
-        xmlSettings.Indent = True
-        xmlSettings.NewLineHandling = NewLineHandling.Entitize
-        'Define the writer 
-        xmlWriter = XmlWriter.Create(myWriter, xmlSettings)
-        'Get the xml serializer
-        xmlSerializer = New XmlSerializer(GetType(AutomationConfiguration))
-        'Serialize
-        xmlSerializer.Serialize(xmlWriter, Me)
-        xmlWriter.Close()
-        myWriter.Close()
-        myWriter.Dispose()
+        Try
+            Dim xmlWriter As XmlWriter
+            Dim xmlSerializer As XmlSerializer
+            'Define the settings for the XML 
+            Dim xmlSettings As New XmlWriterSettings()
+            xmlSettings.Indent = True
+            xmlSettings.NewLineHandling = NewLineHandling.Entitize
+            'Define the writer 
+            xmlWriter = XmlWriter.Create(myWriter, xmlSettings)
+            'Get the xml serializer
+            xmlSerializer = New XmlSerializer(GetType(AutomationConfiguration))
+            'Serialize
+            xmlSerializer.Serialize(xmlWriter, Me)
+            xmlWriter.Close()
+        Finally
+            myWriter.Close()
+            myWriter.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
