@@ -71,6 +71,7 @@ Public Class XIACombo
         End Get
         Set(ByVal Value As String)
             Me.oTextBox.Text = Value
+            SelectDropDownValue(Value)
         End Set
     End Property
 
@@ -149,6 +150,13 @@ Public Class XIACombo
 
 #End Region
 
+    Private Sub SelectDropDownValue(ByVal Value As String)
+        Dim match As ListItem = Me.oDropDownList.Items.FindByValue(Value)
+        If Not (match Is Nothing) Then
+            Me.oDropDownList.SelectedIndex = Me.oDropDownList.Items.IndexOf(match)
+        End If
+    End Sub
+
     Protected Overrides Sub CreateChildControls()
 
         Me.CssClass = "xiacontrol"
@@ -204,10 +212,10 @@ Public Class XIACombo
                 Me.Controls.Add(Me.oRegExpValidator)
             End If
 
-            ' DefaultValue decides the final selection. An empty DefaultValue selects the
-            ' placeholder, and a match replaces the index set above.
+            ' DefaultValue decides the final selection. An empty DefaultValue keeps the index
+            ' set above, and a match replaces it.
             If Me.DefaultValue = "" Then
-                oDropDownList.SelectedIndex = 0
+                oDropDownList.SelectedIndex = SelectedIndex
             Else
                 For Each key As ListItem In Me.oDropDownList.Items
                     ' The match ignores case and surrounding spaces, and the last matching entry
@@ -216,6 +224,11 @@ Public Class XIACombo
                         Me.oDropDownList.SelectedIndex = Me.oDropDownList.Items.IndexOf(key)
                     End If
                 Next
+            End If
+
+            ' A value set through Text, held on the text box until now, takes precedence.
+            If Not Me.oTextBox.Text = "" Then
+                SelectDropDownValue(Me.oTextBox.Text)
             End If
 
         Else
@@ -233,7 +246,9 @@ Public Class XIACombo
             ' Keeps the browser's own suggestions from covering the custom list.
             Me.oTextBox.Attributes.Add("autocomplete", "off")
             Me.oTextBox.Width = "200"
-            Me.oTextBox.Text = Me.DefaultValue
+            If Me.oTextBox.Text = "" Then
+                Me.oTextBox.Text = Me.DefaultValue
+            End If
             Me.Controls.Add(Me.oTextBox)
 
             Me.oDropDown.ID = "XIAComboDropDown"

@@ -77,6 +77,13 @@ Public Class WebControlsTests
         Post(oList, "XIADropDownList", "London")
         Assert.Equal("London", oList.Text)
 
+        ' A value given through Text picks its entry in the drop-down as well
+        Dim oChosen As New XIACombo("Office")
+        oChosen.ID = "OfficeChosen"
+        oChosen.Items.AddRange({"London", "Paris"})
+        oChosen.Text = "London"
+        Assert.Contains("<option selected=""selected"" value=""London"">London</option>", Render(oChosen))
+
         Dim oEdit As New XIACombo("Office")
         oEdit.ID = "OfficeEdit"
         oEdit.EnableEdit = True
