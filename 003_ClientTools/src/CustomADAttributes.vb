@@ -42,17 +42,17 @@ Public Class CustomADAttributes
     Private Sub ctxADAttributes_New_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctxADAttributes_New.Click
 
         Try
-            Dim oAttributeDialog As New CustomADAttibute
-            Dim oAttribute As CustomDirectoryAttribute = oAttributeDialog.NewCustomAttribute
-            If Not oAttribute Is Nothing Then
-                oAttributesCollection.AddEntry(oAttribute.AttributeName, oAttribute.Value)
-                RenderAttributes()
+            Using oAttributeDialog As New CustomADAttibute
+                Dim oAttribute As CustomDirectoryAttribute = oAttributeDialog.NewCustomAttribute
+                If Not oAttribute Is Nothing Then
+                    oAttributesCollection.AddEntry(oAttribute.AttributeName, oAttribute.Value)
+                    RenderAttributes()
 
-                'Raise Control Edited Event
-                RaiseEvent ControlEdited()
+                    'Raise Control Edited Event
+                    RaiseEvent ControlEdited()
 
-            End If
-            oAttributeDialog.Dispose()
+                End If
+            End Using
 
         Catch ex As Exception
             MessageBox.Show("Cannot Create Directory Attribute: " & ex.Message, "Cannot Create Attribute", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
