@@ -85,8 +85,9 @@ Public Class FieldWithPicker
                 Me.Size = sz1
                 Me.MaximumSize = sz1
                 Me.MinimumSize = sz1
-                ' Multiline is not reset here, so the TextBox case relies on the designer's
-                ' single-line default.
+                ' Multiline is reset here, so a field switched back from a multi-line type is
+                ' single-line again.
+                txtInput.Multiline = False
                 txtInput.Height = 21
                 txtInput.ScrollBars = RichTextBoxScrollBars.None
             Case FieldTypeEnum.MultiLine
@@ -297,7 +298,6 @@ NextStep:
             ' The whole text is reset to black and the box font before recolouring, so removed
             ' brackets leave no stale colour.
             txtInput.SelectionColor = Color.Black
-            Dim fnt As New System.Drawing.Font("Microsoft Sans Serif", 10, FontStyle.Regular, GraphicsUnit.Pixel)
             txtInput.SelectionFont = txtInput.Font
 
             'Step through current characters in string, if we hit the start of a variable keep counting until it ends
@@ -414,7 +414,7 @@ NextStep:
 
 
                 Try
-                    If txtInput.Text.Substring(txtInput.SelectionStart + 1, 1) = "[" Then
+                    If txtInput.Text.Substring(txtInput.SelectionStart, 1) = "[" Then
                         e.Handled = True
                     End If
                 Catch ex As Exception
@@ -505,10 +505,14 @@ NextStep:
 
                 'Disallow changes in a variable
 
-                If CursorStatus.InVariable Then
-                    e.Handled = True
+                Try
+                    If CursorStatus.InVariable Then
+                        e.Handled = True
 
-                End If
+                    End If
+                Catch ex As Exception
+                    lblWarnMessage.Visible = True
+                End Try
 
         End Select
 
