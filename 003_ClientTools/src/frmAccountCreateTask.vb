@@ -299,7 +299,7 @@ Public Class frmAccountCreateTask
     ''' <summary>
     ''' Shared handler. Any edit in these controls marks the form as changed.
     ''' </summary>
-    Private Sub AutomationTaskCommon_ControlEdited() Handles AutomationTaskCommon.ControlEdited, CustomADAttributes.ControlEdited, cboOutputAccountName.SelectedIndexChanged, chkCommitImmediately.CheckedChanged, chkMoveExistingAccount.CheckedChanged, chkSetPasswordOnUpdateExisting.CheckedChanged, chkThrowExceptionIfAccountExists.CheckedChanged
+    Private Sub AutomationTaskCommon_ControlEdited() Handles AutomationTaskCommon.ControlEdited, CustomADAttributes.ControlEdited, txtAccountCN.ControlEdited, cboOutputAccountName.SelectedIndexChanged, cboOutputUserName.SelectedIndexChanged, chkCommitImmediately.CheckedChanged, chkMoveExistingAccount.CheckedChanged, chkSetPasswordOnUpdateExisting.CheckedChanged, chkThrowExceptionIfAccountExists.CheckedChanged, chkReplicateActiveDirectory.CheckedChanged, chkUpdateExistingAccount.CheckedChanged
         btnApply.Enabled = True
     End Sub
     ''' <summary>
