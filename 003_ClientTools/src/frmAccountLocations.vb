@@ -48,6 +48,8 @@ Public Class frmAccountLocations
         ' Repaint now so the wait message shows before the directory calls block the UI thread.
         Me.Update()
         Me.Cursor = Cursors.WaitCursor
+        Dim oDom As System.DirectoryServices.ActiveDirectory.Domain = Nothing
+        Dim oForest As Forest = Nothing
         Try
             'Add the items to the treeview.
             Me.tvLocations.Nodes.Clear()
@@ -55,8 +57,6 @@ Public Class frmAccountLocations
             'Parent node
             Dim pnode As TreeNode
             Dim tnode As TreeNode
-
-            Dim oDom As System.DirectoryServices.ActiveDirectory.Domain
 
             pnode = Me.tvLocations.Nodes.Add(My.Computer.Name & " (Local Computer)")
             pnode.ImageIndex = 1
@@ -71,8 +71,7 @@ Public Class frmAccountLocations
 
             'Internal network node
             oDom = Domain.GetCurrentDomain
-            Dim oForest As Forest
-            oForest = Domain.GetCurrentDomain.Forest
+            oForest = oDom.Forest
             Dim internalNode As TreeNode
             'Add internal network first
             For Each oDomain As Domain In oForest.Domains
@@ -114,6 +113,8 @@ Public Class frmAccountLocations
             ' Runs on failure too, so the wait message never stays over the tree.
             Me.Cursor = Windows.Forms.Cursors.Default
             Me.lblFindingLocations.Visible = False
+            If oForest IsNot Nothing Then oForest.Dispose()
+            If oDom IsNot Nothing Then oDom.Dispose()
         End Try
     End Sub
 
