@@ -67,10 +67,11 @@ Partial Public Class frmAutomationProfiles
 
             ' This constructor overwrites an existing file rather than appending, and writes
             ' UTF-8.
-            Dim MyStreamWriter As StreamWriter = New StreamWriter(MySaveFileDialog.FileName)
-            MyStreamWriter.Write(ConfigXML)
-            MyStreamWriter.Close()
-            MyStreamWriter.Dispose()
+            Using MyStreamWriter As StreamWriter = New StreamWriter(MySaveFileDialog.FileName)
+                MyStreamWriter.Write(ConfigXML)
+                MyStreamWriter.Close()
+                MyStreamWriter.Dispose()
+            End Using
 
         Catch ex As Exception
             MessageBox.Show("Could not save file: " & ex.Message, "Error Saving File", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
