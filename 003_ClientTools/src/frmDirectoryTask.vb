@@ -81,7 +81,7 @@ Public Class frmDirectoryTask
         oDirectoryTask.FileServer = txtFileServer.Text
         oDirectoryTask.UpdateExistingDirectory = chkUpdateExisting.Checked
         oDirectoryTask.AllowMaximum = Not (radLimit_On.Checked)
-        oDirectoryTask.MaximumAllowed = CInt(txtLimit.Text)
+        If radLimit_On.Checked Then oDirectoryTask.MaximumAllowed = CInt(txtLimit.Text)
         oDirectoryTask.ShareDescription = txtShareDescription.Text
         oDirectoryTask.ShareName = txtShareName.Text
 
@@ -91,14 +91,14 @@ Public Class frmDirectoryTask
         If radShare_DoNotShare.Checked Then oDirectoryTask.ShareDirectoryAction = ShareDirectoryAction.DoNotShare
         If radShare_DeleteShare.Checked Then oDirectoryTask.ShareDirectoryAction = ShareDirectoryAction.DeleteShare
         If radShare_CreateShare.Checked Then oDirectoryTask.ShareDirectoryAction = ShareDirectoryAction.CreateShare
-        oDirectoryTask.SharePermissions = oTempSharePermissions
+        oDirectoryTask.SharePermissions = oTempSharePermissions.Clone
 
 
         oDirectoryTask.XIATakeOwnership = chkXIATakeOwnership.Checked
         oDirectoryTask.InheritXIAOwnership = chkInheritXIAOwnership.Checked
         oDirectoryTask.InheritNTFSPermissions = chkInheritNTFSPermissions.Checked
         oDirectoryTask.ReplaceNTFSPermissionsOnChild = chkReplaceNTFSPermissionsOnChild.Checked
-        oDirectoryTask.NTFSPermissions = oTempNTFSPermissions
+        oDirectoryTask.NTFSPermissions = oTempNTFSPermissions.Clone
 
         btnApply.Enabled = False
     End Sub
