@@ -1,6 +1,7 @@
 Imports CALSANEX.XIA.Automation
 Public Class frmMailboxEnable
     Private oMailboxEnableTask As MailboxEnableTask
+    Private oPickerText As New System.Collections.Generic.Dictionary(Of FieldWithPicker, String)
 
     ''' <summary>
     ''' Keeps the task reference; CommitSettings writes back into this same object.
@@ -89,9 +90,9 @@ Public Class frmMailboxEnable
     Private Sub cboExchangeMode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboExchangeMode.SelectedIndexChanged
         Dim SelectedVersion As ExchangeVersion = CType(Me.cboExchangeMode.SelectedIndex, ExchangeVersion)
         ' Re-enable everything first, because an earlier selection may have disabled these fields.
-        Me.txtExchangeOrganisation.Enabled = True
-        Me.txtExchangeStorageGroup.Enabled = True
-        Me.txtExchangeAdminGroup.Enabled = True
+        EnablePicker(Me.txtExchangeOrganisation)
+        EnablePicker(Me.txtExchangeStorageGroup)
+        EnablePicker(Me.txtExchangeAdminGroup)
 
         If SelectedVersion = ExchangeVersion.Exchange2007 Or SelectedVersion = ExchangeVersion.Exchange2010 Then
             DisablePicker(Me.txtExchangeOrganisation)
@@ -104,11 +105,18 @@ Public Class frmMailboxEnable
     End Sub
 
     Private Sub DisablePicker(ByVal Picker As FieldWithPicker)
-        ' The old value is overwritten, so committing stores " -" and choosing an older version
-        ' later re-enables the field without restoring its text.
+        ' The old value is kept aside, so choosing an older version later restores its text.
+        If Picker.Enabled Then oPickerText(Picker) = Picker.Text
         Picker.Text = " -"
         Picker.Enabled = False
 
+    End Sub
+
+    Private Sub EnablePicker(ByVal Picker As FieldWithPicker)
+        If Not Picker.Enabled AndAlso Picker.Text = " -" AndAlso oPickerText.ContainsKey(Picker) Then
+            Picker.Text = oPickerText(Picker)
+        End If
+        Picker.Enabled = True
     End Sub
 
 End Class

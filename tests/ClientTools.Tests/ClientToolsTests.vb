@@ -408,11 +408,16 @@ Public Class ClientToolsTests
     <Fact>
     Public Sub MailboxEditorRefusesAnEmptyTaskName()
         Dim oConfig As AutomationConfiguration = SampleConfiguration()
-        oConfig.AutomationProfiles(0).AutomationTasks(0) = NewTask("MailboxEnableTask")
+        oConfig.AutomationProfiles(0).AutomationTasks(0) = New MailboxEnableTask With {.ExchangeOrganisation = "Head Office"}
+        Dim sOrganisation As String = Nothing
         WithEditor(oConfig, Sub(oUi, oEditor, oServer)
                                 SelectNode(oEditor, "Automation Tasks")
                                 oEditor.lvAutomationTasks.Items(0).Selected = True
                                 oUi.OnDialog(Of frmMailboxEnable)(Sub(f)
+                                                                      ' A newer Exchange version and back again keeps the organisation
+                                                                      f.cboExchangeMode.SelectedIndex = 2
+                                                                      f.cboExchangeMode.SelectedIndex = 0
+                                                                      sOrganisation = f.txtExchangeOrganisation.Text
                                                                       f.AutomationTaskCommon.txtTaskName.Text = ""
                                                                       oUi.OnMessage("Error Committing Data", DialogResult.OK)
                                                                       f.btnOK.PerformClick()
@@ -421,6 +426,7 @@ Public Class ClientToolsTests
                                 oEditor.ctxmAutomationTasks_Properties.PerformClick()
                                 oUi.Until(Function() oUi.AllAnswered)
                                 Assert.Equal(New MailboxEnableTask().TaskName, Profile.AutomationTasks(0).TaskName)
+                                Assert.Equal("Head Office", sOrganisation)
                             End Sub)
     End Sub
 
