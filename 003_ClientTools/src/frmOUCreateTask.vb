@@ -105,7 +105,7 @@ Public Class frmOUCreateTask
 
 #End Region
 
-    Private Sub AutomationTaskCommon_ControlEdited() Handles AutomationTaskCommon.ControlEdited, txtZipPostalCode.ControlEdited, txtStateProvince.ControlEdited, txtOUName.ControlEdited, txtLDAPPath.ControlEdited, txtCountryRegionCode.ControlEdited, txtCountryRegion.ControlEdited, txtStreet.ControlEdited, txtDescription.ControlEdited, txtCity.ControlEdited, chkUpdateExisting.CheckedChanged, CustomADAttributes.ControlEdited
+    Private Sub AutomationTaskCommon_ControlEdited() Handles AutomationTaskCommon.ControlEdited, txtZipPostalCode.ControlEdited, txtStateProvince.ControlEdited, txtOUName.ControlEdited, txtLDAPPath.ControlEdited, txtCountryRegionCode.ControlEdited, txtCountryRegion.ControlEdited, txtStreet.ControlEdited, txtDescription.ControlEdited, txtCity.ControlEdited, chkUpdateExisting.CheckedChanged, chkCommitImmediately.CheckedChanged, CustomADAttributes.ControlEdited
         btnApply.Enabled = True
     End Sub
 
