@@ -57,7 +57,7 @@ Public Class frmPasswordResetTask
     End Sub
 
     Private Sub AutomationTaskCommon_ControlEdited() Handles AutomationTaskCommon.ControlEdited, _
-        txtAccountName.ControlEdited
+        txtAccountName.ControlEdited, txtPassword.ControlEdited, chkUnlockAccount.CheckedChanged
         Me.btnApply.Enabled = True
     End Sub
 
