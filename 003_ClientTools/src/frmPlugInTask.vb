@@ -45,7 +45,7 @@ Public Class frmPlugInTask
         Call FormSupport.CheckControl(txtPlugInName)
 
         ' For example, "report.dll" passes, while "report" has an empty extension and is rejected.
-        If System.IO.Path.GetExtension(txtPlugInName.Text) <> ".dll" Then Throw New ApplicationException("The PlugIn Name must be in the format filename.dll")
+        If Not String.Equals(System.IO.Path.GetExtension(txtPlugInName.Text), ".dll", StringComparison.OrdinalIgnoreCase) Then Throw New ApplicationException("The PlugIn Name must be in the format filename.dll")
     End Sub
 
     Private Sub AutomationTaskCommon_ControlEdited() Handles AutomationTaskCommon.ControlEdited, _
