@@ -38,6 +38,8 @@ Public Class frmVariableSelector
         'Populate the list of variables etc....
         'Clear the internal lookup
         Me.VariableLookup.Clear()
+        Me.lstvVariableSelection.Items.Clear()
+        Me.lstvVariableSelection.Groups.Clear()
         'Set the variable visibility flags
         Me._ShowHiddenVariables = ShowHiddenVariables
         Me._ShowUserVariables = ShowUserVariables
