@@ -48,12 +48,18 @@ Module modMaster
             If Not ex.InnerException Is Nothing Then
                 frmError.txtErrorMessage.Text &= " - " & ex.InnerException.Message
             End If
+        End If
 
-            If Not Recommendations Is Nothing Then
-                frmError.txtErrorMessage.Text &= Environment.NewLine & Environment.NewLine
-                For Each oRecommendation As String In Recommendations
-                    frmError.txtErrorMessage.Text &= Environment.NewLine & oRecommendation
-                Next
+        If Not Recommendations Is Nothing Then
+            frmError.txtErrorMessage.Text &= Environment.NewLine & Environment.NewLine
+            For Each oRecommendation As String In Recommendations
+                frmError.txtErrorMessage.Text &= Environment.NewLine & oRecommendation
+            Next
+        End If
+
+        If Not ex Is Nothing Then
+            If Not frmError.tabcMaster.TabPages.Contains(frmError.tabExtendedInformation) Then
+                frmError.tabcMaster.TabPages.Add(frmError.tabExtendedInformation)
             End If
 
             frmError.txtExtendedError.Text = ex.ToString
@@ -87,6 +93,10 @@ Module modMaster
 
         If IgnoreSSLSet = True Then
             Return True
+        End If
+
+        If certificate Is Nothing Then
+            Return False
         End If
 
         If certificate IsNot Nothing AndAlso AcceptedCertificateHash IsNot Nothing AndAlso _
