@@ -142,13 +142,14 @@ Public Class DeleteInstance
                     oStartInfo.Arguments = " -D " & QuoteArgument("http/" & oXIAInstance.InstanceName) & " " & QuoteArgument(oXIAInstance.DomainName & "\" & oXIAInstance.UserName)
                     Log("Running SetSPN with command line: " & oStartInfo.Arguments)
                     oStartInfo.WindowStyle = ProcessWindowStyle.Minimized
-                    Dim oProc As Process = Process.Start(oStartInfo)
-                    ' Waits at most 60 seconds. If setspn is still running, reading ExitCode
-                    ' throws and the error is reported below.
-                    oProc.WaitForExit(60000)
-                    If oProc.ExitCode <> 0 Then
-                        Throw New ApplicationException(" - SetSPN Exit code " & oProc.ExitCode)
-                    End If
+                    Using oProc As Process = Process.Start(oStartInfo)
+                        ' Waits at most 60 seconds. If setspn is still running, reading ExitCode
+                        ' throws and the error is reported below.
+                        oProc.WaitForExit(60000)
+                        If oProc.ExitCode <> 0 Then
+                            Throw New ApplicationException(" - SetSPN Exit code " & oProc.ExitCode)
+                        End If
+                    End Using
                     AddLine("Clear SPN for " & oXIAInstance.InstanceName, "Complete")
 
 
@@ -161,11 +162,12 @@ Public Class DeleteInstance
                                             strDomainName) & " " & QuoteArgument(oXIAInstance.DomainName & "\" & oXIAInstance.UserName)
                     Log("Running SetSPN with command line: " & oStartInfo.Arguments)
 
-                    oProc = Process.Start(oStartInfo)
-                    oProc.WaitForExit(60000)
-                    If oProc.ExitCode <> 0 Then
-                        Throw New ApplicationException(" - SetSPN Exit code " & oProc.ExitCode)
-                    End If
+                    Using oProc As Process = Process.Start(oStartInfo)
+                        oProc.WaitForExit(60000)
+                        If oProc.ExitCode <> 0 Then
+                            Throw New ApplicationException(" - SetSPN Exit code " & oProc.ExitCode)
+                        End If
+                    End Using
                     AddLine("Clear SPN for " & oXIAInstance.InstanceName & "." & strDomainName, "Complete")
 
                 Catch ex As Exception
