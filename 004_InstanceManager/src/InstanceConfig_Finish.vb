@@ -45,6 +45,7 @@ Public Class InstanceConfig_Finish
 
         btnBack.Enabled = False
         btnCancelWizard.Enabled = False
+        btnOK.Enabled = False
         btnOK.Text = "Finish"
 
         Me.Cursor = Cursors.WaitCursor
@@ -97,6 +98,7 @@ Public Class InstanceConfig_Finish
             Catch ex As Exception
                 LogError(ex.Message)
             End Try
+            btnOK.Enabled = True
         End Try
     End Sub
 
