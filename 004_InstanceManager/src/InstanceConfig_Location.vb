@@ -37,36 +37,39 @@ Public Class InstanceConfig_Location
         ' no name clash is checked.
         If Environment.OSVersion.Version.Major = 5 Then
             Log("Testing for Web Site Existance: """ & InstanceName & """")
-            Dim WebDirectory As New DirectoryEntry("IIS://" & Environment.MachineName & "/W3SVC")
-            Dim WebSite As DirectoryEntry
-            Dim Counter As Integer = 0
-            For Each WebSite In WebDirectory.Children
-                If WebSite.SchemaClassName = "IIsWebServer" Then
+            Using WebDirectory As New DirectoryEntry("IIS://" & Environment.MachineName & "/W3SVC")
+                Dim WebSite As DirectoryEntry
+                Dim Counter As Integer = 0
+                For Each WebSite In WebDirectory.Children
+                    Using WebSite
+                        If WebSite.SchemaClassName = "IIsWebServer" Then
 
-                    Dim WebSiteName As String = WebSite.Properties("ServerComment").Value.ToString
-                    ' ServerComment is the site description; the match ignores case and
-                    ' surrounding spaces.
-                    If WebSiteName.ToLower.Trim = InstanceName.ToLower.Trim Then
-                        Throw New ApplicationException("The Specified XIAServer Instance Name is already in use")
-                    End If
-                    ' ServerBindings holds a single string when a site has one binding and an
-                    ' object array when it has several.
-                    If WebSite.Properties("ServerBindings").Value.GetType.Name.ToLower = "string" Then
-                        ' Each binding reads "IP:Port:HostHeader", so index 2 is the host header;
-                        ' for example ":80:XIAServer" clashes with the name "xiaserver".
-                        If WebSite.Properties("ServerBindings").Value.ToString.Split(Char.Parse(":"))(2).ToLower = InstanceName.ToLower Then
-                            Throw New ApplicationException("The specified InstanceName """ & InstanceName & """ is already used as a Host Header within the Web Site """ & WebSiteName & """")
-                        End If
-                    Else
-                        For Each Value As Object In CType(WebSite.Properties("ServerBindings").Value, Object())
-                            Dim sbValue As String = CType(Value, String)
-                            If sbValue.Split(Char.Parse(":"))(2).ToLower = InstanceName.ToLower Then
-                                Throw New ApplicationException("The specified InstanceName """ & InstanceName & """ is already used as a Host Header within the Web Site """ & WebSiteName & """")
+                            Dim WebSiteName As String = WebSite.Properties("ServerComment").Value.ToString
+                            ' ServerComment is the site description; the match ignores case and
+                            ' surrounding spaces.
+                            If WebSiteName.ToLower.Trim = InstanceName.ToLower.Trim Then
+                                Throw New ApplicationException("The Specified XIAServer Instance Name is already in use")
                             End If
-                        Next
-                    End If
-                End If
-            Next
+                            ' ServerBindings holds a single string when a site has one binding and an
+                            ' object array when it has several.
+                            If WebSite.Properties("ServerBindings").Value.GetType.Name.ToLower = "string" Then
+                                ' Each binding reads "IP:Port:HostHeader", so index 2 is the host header;
+                                ' for example ":80:XIAServer" clashes with the name "xiaserver".
+                                If WebSite.Properties("ServerBindings").Value.ToString.Split(Char.Parse(":"))(2).ToLower = InstanceName.ToLower Then
+                                    Throw New ApplicationException("The specified InstanceName """ & InstanceName & """ is already used as a Host Header within the Web Site """ & WebSiteName & """")
+                                End If
+                            Else
+                                For Each Value As Object In CType(WebSite.Properties("ServerBindings").Value, Object())
+                                    Dim sbValue As String = CType(Value, String)
+                                    If sbValue.Split(Char.Parse(":"))(2).ToLower = InstanceName.ToLower Then
+                                        Throw New ApplicationException("The specified InstanceName """ & InstanceName & """ is already used as a Host Header within the Web Site """ & WebSiteName & """")
+                                    End If
+                                Next
+                            End If
+                        End If
+                    End Using
+                Next
+            End Using
         End If
     End Sub
 
