@@ -71,10 +71,12 @@ Public Class InstanceConfig_Security
         Try
 
             'Check to see if we can authenticate with the provided username and password.
-            Dim TESTEntry As New System.DirectoryServices.DirectoryEntry("LDAP://" & DomainName, DomainName & "\" & Me.txtUserName.Text, Me.txtPassword.Text)
+            Using TESTEntry As New System.DirectoryServices.DirectoryEntry("LDAP://" & DomainName, DomainName & "\" & Me.txtUserName.Text, Me.txtPassword.Text)
 
-            'This just seems to force the object to connect.
-            TESTEntry.Properties.Count.ToString()
+                'This just seems to force the object to connect.
+                TESTEntry.Properties.Count.ToString()
+
+            End Using
 
         Catch ex As Exception
 
