@@ -153,9 +153,9 @@ Public Class InstanceConfig_Finish
         For Each SourceFile In IO.Directory.GetFiles(SourceDirectory)
             FileName = IO.Path.GetFileName(SourceFile)
 
-            ' The name is compared case-insensitively with surrounding spaces trimmed, at every
-            ' folder level.
-            If FileName.ToLower.Trim = "web.config" Then
+            ' The name is compared case-insensitively with surrounding spaces trimmed, at the top
+            ' level only, where DeployWebConfig writes the instance's own.
+            If FileName.ToLower.Trim = "web.config" AndAlso SourceDirectory = Application.StartupPath + "\SourceFiles" Then
                 ' do not overwrite the web.config file.
             Else
                 DestFile = IO.Path.Combine(DestinationDirectory, FileName)

@@ -171,6 +171,8 @@ Public Class frmMaster
                         SiteComment = WebSite.Properties("ServerComment").Value.ToString
                     Catch ex As Exception
                         Throw New ApplicationException("Could not locate Web Site")
+                    Finally
+                        WebSite.Dispose()
                     End Try
 
                     'Find the Virtual Directory
@@ -186,7 +188,11 @@ Public Class frmMaster
                             VD = New DirectoryServices.DirectoryEntry("IIS://" & Environment.MachineName & "/W3SVC/" & ThisInstance.WebSiteID.ToString & "/ROOT/" & ThisInstance.InstanceName)
                         End If
 
-                        InstancePath = VD.Properties("Path").Value.ToString
+                        Try
+                            InstancePath = VD.Properties("Path").Value.ToString
+                        Finally
+                            VD.Dispose()
+                        End Try
 
                         'Record Path in list item
                         ThisItem.Tag = InstancePath
@@ -329,8 +335,8 @@ Public Class frmMaster
         Dim DestinationDirectoryPath As String
         For Each LevelOneFile In Directory.GetFiles(SourceDirectory)
             FileName = System.IO.Path.GetFileName(LevelOneFile)
-            ' Ignore web config file in source file areas.
-            If FileName.ToLower = "web.config" Then Continue For
+            ' Ignore the top-level web config file in source file areas.
+            If FileName.ToLower = "web.config" AndAlso SourceDirectory = Application.StartupPath & "\SourceFiles" Then Continue For
             ' File.Copy without an overwrite flag throws if the target exists, so this relies on
             ' SelectivelyDeleteDirectory having cleared the destination first.
             DestinationFilePath = System.IO.Path.Combine(DestinationDirectory, FileName)
