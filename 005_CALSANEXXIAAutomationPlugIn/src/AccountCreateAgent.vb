@@ -77,14 +77,16 @@ Public Class AccountCreateAgent
                 Dim oSearcher As New DirectorySearcher("LDAP://" + oTarget.DomainDN)
 
                 'Derive filter for account search
-                oSearcher.Filter = "(&(objectCategory=person)(objectClass=user)(samAccountName=" + oLogonName.LogonName + "))"
+                oSearcher.Filter = "(&(objectCategory=person)(objectClass=user)(samAccountName=" + ActiveDirectorySupport.EscapeLDAPFilterValue(oLogonName.LogonName) + "))"
 
                 'Search for the User Account
+                If oResults IsNot Nothing Then oResults.Dispose()
                 oResults = oSearcher.FindAll
 
                 ' oResults is replaced on each pass. After the loop it holds the search for the
                 ' chosen name, which is what the later uses of oResults(0) rely on.
                 AccountExists = (oResults.Count > 0)
+                oSearcher.Dispose()
 
                 oChosenAccountLogonName = oLogonName
 
@@ -216,11 +218,14 @@ Public Class AccountCreateAgent
         Catch ex As Exception
             ' Failures are reported here and not rethrown to the caller.
             ReportFailure(ex, oAccountCreateTask)
+        Finally
+            If oResults IsNot Nothing Then oResults.Dispose()
         End Try
 
-        ' This is outside the Try, so replication still runs after a failure has been reported.
+        ' This is outside the Try, so replication still runs after a failure has been reported,
+        ' provided the target was resolved.
         ' The Exit Sub taken when an existing account is not to be updated skips it.
-        ReplicateAD(oTarget.DomainName, oTarget.DomainDN)
+        If oTarget IsNot Nothing Then ReplicateAD(oTarget.DomainName, oTarget.DomainDN)
     End Sub
 
     Private Sub ReplicateAD(ByVal DomainName As String, ByVal PartitionName As String)
@@ -455,6 +460,9 @@ Public Class AccountCreateAgent
         Else
             TraceEvent("XIA was requested to not alter User Must Change Password setting")
         End If
+
+        oUserPrincipal.Dispose()
+        oPrincipalContext.Dispose()
 
         'Terminal Services Configuration
 

@@ -137,7 +137,7 @@ Public Class ActiveDirectorySupport
     ''' </summary>
     ''' <param name="Value">The value to place within the filter</param>
     ''' <returns>The escaped value</returns>
-    Private Shared Function EscapeLDAPFilterValue(ByVal Value As String) As String
+    Friend Shared Function EscapeLDAPFilterValue(ByVal Value As String) As String
         ' The backslash is replaced first so that the backslashes added by the later replacements
         ' are not escaped again. For example, "a*b" becomes "a\2ab".
         Return Value.Replace("\", "\5c").Replace("*", "\2a").Replace("(", "\28").Replace(")", "\29").Replace(ChrW(0), "\00")
