@@ -117,18 +117,20 @@ Public Class ActiveDirectorySupport
         Dim DomainToSearch As String = AccountName.Split(CChar("\"))(0)
         Dim UserName As String = AccountName.Split(CChar("\"))(1)
 
-        Dim Searcher As New DirectorySearcher("LDAP://" & DomainToSearch)
-        ' The user name is escaped so that characters such as * or ( match literally instead of
-        ' widening the filter.
-        Searcher.Filter = "(&(objectCategory=person)(objectClass=user)(sAMAccountName=" & EscapeLDAPFilterValue(UserName) & "))"
-        Dim oResults As SearchResultCollection = Searcher.FindAll()
+        Using Searcher As New DirectorySearcher("LDAP://" & DomainToSearch)
+            ' The user name is escaped so that characters such as * or ( match literally instead of
+            ' widening the filter.
+            Searcher.Filter = "(&(objectCategory=person)(objectClass=user)(sAMAccountName=" & EscapeLDAPFilterValue(UserName) & "))"
+            Using oResults As SearchResultCollection = Searcher.FindAll()
 
-        If oResults.Count = 0 Then
-            Throw New ApplicationException("The specified User Name """ & AccountName & """ could not be found within the Domain """ & DomainToSearch & """")
-        End If
+                If oResults.Count = 0 Then
+                    Throw New ApplicationException("The specified User Name """ & AccountName & """ could not be found within the Domain """ & DomainToSearch & """")
+                End If
 
-        ' When several accounts match, the first one returned is used.
-        Return oResults(0).GetDirectoryEntry
+                ' When several accounts match, the first one returned is used.
+                Return oResults(0).GetDirectoryEntry
+            End Using
+        End Using
 
     End Function
 
@@ -185,25 +187,28 @@ Public Class ActiveDirectorySupport
 
         End Select
 
-        Dim Searcher As New DirectorySearcher()
-        Searcher.CacheResults = False
-        Searcher.SearchRoot = New DirectoryEntry(SearchRoot)
-        ' Only the one property is requested, since it is the only value read from each result.
-        Searcher.PropertiesToLoad.Clear()
+        Using Searcher As New DirectorySearcher()
+            Searcher.CacheResults = False
+            Searcher.SearchRoot = New DirectoryEntry(SearchRoot)
+            ' Only the one property is requested, since it is the only value read from each result.
+            Searcher.PropertiesToLoad.Clear()
 
-        Searcher.PropertiesToLoad.Add(LDAPSearchProperty)
-        Searcher.Filter = LDAPSearchFilter
+            Searcher.PropertiesToLoad.Add(LDAPSearchProperty)
+            Searcher.Filter = LDAPSearchFilter
 
-        If oVariable.ADSearchSubtree = True Then
-            Searcher.SearchScope = SearchScope.Subtree
-        Else
-            ' OneLevel returns direct children of the root only, not the root itself.
-            Searcher.SearchScope = SearchScope.OneLevel
-        End If
+            If oVariable.ADSearchSubtree = True Then
+                Searcher.SearchScope = SearchScope.Subtree
+            Else
+                ' OneLevel returns direct children of the root only, not the root itself.
+                Searcher.SearchScope = SearchScope.OneLevel
+            End If
 
-        For Each oSearchResult As SearchResult In Searcher.FindAll
-            oResults.Add(CStr(oSearchResult.GetDirectoryEntry.Properties(LDAPSearchProperty).Value))
-        Next
+            Using oSearchResults As SearchResultCollection = Searcher.FindAll
+                For Each oSearchResult As SearchResult In oSearchResults
+                    oResults.Add(CStr(oSearchResult.GetDirectoryEntry.Properties(LDAPSearchProperty).Value))
+                Next
+            End Using
+        End Using
 
         ' Sort the list by Alphabetic Order 
         oResults.Sort()
