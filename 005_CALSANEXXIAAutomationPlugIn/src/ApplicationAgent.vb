@@ -32,36 +32,37 @@ Public Class ApplicationAgent
                 Throw New ApplicationException("The specified Application working path """ & oApplicationTask.ApplicationWorkingDirectory & """ was not found")
             End If
 
-            Dim ApplicationProcess As New System.Diagnostics.Process
+            Using ApplicationProcess As New System.Diagnostics.Process
 
-            ApplicationProcess.StartInfo.FileName = oApplicationTask.ApplicationEXEPath
-            ApplicationProcess.StartInfo.Arguments = oApplicationTask.CommandLineArguments
-            ApplicationProcess.StartInfo.WorkingDirectory = oApplicationTask.ApplicationWorkingDirectory
-            TraceEvent("Preparing to Execute Application """ & oApplicationTask.ApplicationEXEPath & """ with arguments """ & oApplicationTask.CommandLineArguments & """ Wait for Exit: " & oApplicationTask.WaitForCompletion.ToString, AuditType.Information)
+                ApplicationProcess.StartInfo.FileName = oApplicationTask.ApplicationEXEPath
+                ApplicationProcess.StartInfo.Arguments = oApplicationTask.CommandLineArguments
+                ApplicationProcess.StartInfo.WorkingDirectory = oApplicationTask.ApplicationWorkingDirectory
+                TraceEvent("Preparing to Execute Application """ & oApplicationTask.ApplicationEXEPath & """ with arguments """ & oApplicationTask.CommandLineArguments & """ Wait for Exit: " & oApplicationTask.WaitForCompletion.ToString, AuditType.Information)
 
-            ApplicationProcess.Start()
-            ' When WaitForCompletion is False, the exit code is never read and success is audited
-            ' as soon as the process has started.
-            If oApplicationTask.WaitForCompletion Then
-                TraceEvent("Waiting " & (oApplicationTask.TimeOutSeconds * 1000) & " for Application to Exit...")
-                ' TimeOutSeconds is in seconds and WaitForExit takes milliseconds, so 30 seconds
-                ' becomes 30000.
-                ApplicationProcess.WaitForExit(oApplicationTask.TimeOutSeconds * 1000)
+                ApplicationProcess.Start()
+                ' When WaitForCompletion is False, the exit code is never read and success is audited
+                ' as soon as the process has started.
+                If oApplicationTask.WaitForCompletion Then
+                    TraceEvent("Waiting " & (oApplicationTask.TimeOutSeconds * 1000) & " for Application to Exit...")
+                    ' TimeOutSeconds is in seconds and WaitForExit takes milliseconds, so 30 seconds
+                    ' becomes 30000.
+                    ApplicationProcess.WaitForExit(oApplicationTask.TimeOutSeconds * 1000)
 
-                ' WaitForExit returns on timeout without throwing, so HasExited decides. The
-                ' process is killed before the exception so it does not keep running.
-                If Not ApplicationProcess.HasExited Then
-                    ApplicationProcess.Kill()
-                    Throw New ApplicationException("The application failed to complete within the required timeout period of " & oApplicationTask.TimeOutSeconds.ToString & " seconds - so XIA forcefully Terminated this Process [PID: " & ApplicationProcess.Id.ToString & "]")
+                    ' WaitForExit returns on timeout without throwing, so HasExited decides. The
+                    ' process is killed before the exception so it does not keep running.
+                    If Not ApplicationProcess.HasExited Then
+                        ApplicationProcess.Kill()
+                        Throw New ApplicationException("The application failed to complete within the required timeout period of " & oApplicationTask.TimeOutSeconds.ToString & " seconds - so XIA forcefully Terminated this Process [PID: " & ApplicationProcess.Id.ToString & "]")
+                    End If
+
+                    ' ExitCode can only be read once the process has exited, which the check above
+                    ' ensures.
+                    If Not ApplicationProcess.ExitCode = 0 Then
+                        Throw New ApplicationException("Application failed to execute with Error Code: " & ApplicationProcess.ExitCode)
+                    End If
+
                 End If
-
-                ' ExitCode can only be read once the process has exited, which the check above
-                ' ensures.
-                If Not ApplicationProcess.ExitCode = 0 Then
-                    Throw New ApplicationException("Application failed to execute with Error Code: " & ApplicationProcess.ExitCode)
-                End If
-
-            End If
+            End Using
 
             'Success
             Me.AuditEvent("Executed Application """ & oApplicationTask.ApplicationEXEPath & """ with arguments """ & oApplicationTask.CommandLineArguments & """", AuditType.Success)
