@@ -85,7 +85,7 @@ Partial Class controls_AuditViewer_AuditViewer
 
             'load up the user accounts for the XIA admin
             'get all the domain directories
-            For Each dirDomain As String In System.IO.Directory.GetDirectories(AuditDirectory)
+            For Each dirDomain As String In If(System.IO.Directory.Exists(AuditDirectory), System.IO.Directory.GetDirectories(AuditDirectory), New String() {})
 
                 'get all the user directories
                 For Each dirUser As String In System.IO.Directory.GetDirectories(dirDomain)
@@ -143,6 +143,9 @@ Partial Class controls_AuditViewer_AuditViewer
         If IsInsideAuditDirectory(AuditDirectory & "\" & strUserAccount) = False OrElse System.IO.Directory.Exists(AuditDirectory & "\" & strUserAccount) = False Then
             cboAuditFile.Items.Add("[No Audit Files Found]")
             cboAuditFile.Enabled = False
+            lblAutomationCount.Text = "-"
+            lblAutomationSummary.Text = "-"
+            lblUserAccount.Text = "-"
         Else
 
             Dim newSelection As New ListItem()
