@@ -48,6 +48,9 @@ Public Class AutomationEngine
 
         Try
 
+            'Creates a new audit section for this automation
+            oAuditLog.CreateAuditSection()
+
             'Set automation status's identity details
             Me.oAutomationStatus = oAutomationStatus
             ' Records the Windows identity of the process that runs the tasks, not the XIA user
@@ -97,9 +100,6 @@ Public Class AutomationEngine
                 End If
 
             Next
-
-            'Creates a new audit section for this automation
-            oAuditLog.CreateAuditSection()
 
             'Logs the output to the 
             oAuditLog.AuditEvent("Automation Engine", "Automation Started", AuditType.Information)
