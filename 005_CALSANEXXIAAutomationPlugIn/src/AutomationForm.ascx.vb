@@ -79,9 +79,9 @@ Partial Public Class AutomationForm
             cboAutomationProfiles.Attributes("onchange") = "document.body.style.cursor='wait';"
 
             'if there's no AutomationProfiles, we fail
-            If cboAutomationProfiles.Items.Count = 0 Then
+            If cboAutomationProfiles.Items.Count <= 1 Then
                 ' Once setup has bound the list, the placeholder keeps the count at 1 or more, so
-                ' this fires only when the list was never filled.
+                ' a count of 1 or less means no profile was listed.
                 Throw New ApplicationException("XIA Server cannot continue - there are currently no Automation Profiles designed that you can access. Please contact the Administrator of this system.")
             End If
 
