@@ -89,7 +89,7 @@ Public Class AutomationFormCSV
                 IntialFormSetup()
             End If
 
-            If cboAutomationProfiles.Items.Count = 0 Then
+            If cboAutomationProfiles.Items.Count <= 1 Then
                 Throw New ApplicationException("XIA Server cannot continue - there are currently no Automation Profiles designed that you have permission to. Please contact the Administrator of this system.")
             End If
 
