@@ -9,6 +9,8 @@ Public Class AutomationStatusCollection
 
     Inherits Collection(Of AutomationStatus)
 
+    Private Shared ReadOnly StatusLock As New Object
+
     ''' <summary>
     ''' Returns Nothing when no collection exists yet or when the account has no status. Needs a
     ''' current HttpContext.
@@ -29,7 +31,9 @@ Public Class AutomationStatusCollection
 
             'Find the required status item within the collection
             Dim RequiredStatus As AutomationStatus
-            RequiredStatus = oCurrentStatus.FindByName(ProvisionAccount)
+            SyncLock StatusLock
+                RequiredStatus = oCurrentStatus.FindByName(ProvisionAccount)
+            End SyncLock
 
             Return RequiredStatus
 
@@ -44,25 +48,29 @@ Public Class AutomationStatusCollection
     ''' </summary>
     Public Shared Function CreateStatus(ByVal UserAccount As String) As AutomationStatus
 
-        'Checks First if the Application Object has been Created
-        If HttpContext.Current.Application("AutomationStatusCollection") Is Nothing Then
+        SyncLock StatusLock
 
-            'Creates a blank Collection.
-            Dim NewStatus As New AutomationStatusCollection
-            HttpContext.Current.Application("AutomationStatusCollection") = NewStatus
+            'Checks First if the Application Object has been Created
+            If HttpContext.Current.Application("AutomationStatusCollection") Is Nothing Then
 
-        End If
+                'Creates a blank Collection.
+                Dim NewStatus As New AutomationStatusCollection
+                HttpContext.Current.Application("AutomationStatusCollection") = NewStatus
 
-        Dim oCurrentStatus As AutomationStatusCollection
+            End If
 
-        'Then grabs the collection from the Application Variable
-        oCurrentStatus = CType(HttpContext.Current.Application("AutomationStatusCollection"), AutomationStatusCollection)
+            Dim oCurrentStatus As AutomationStatusCollection
 
-        'Create the current status item from the Application Object and add it to the collection
-        Dim RequiredStatus As AutomationStatus
-        RequiredStatus = oCurrentStatus.Add(UserAccount)
+            'Then grabs the collection from the Application Variable
+            oCurrentStatus = CType(HttpContext.Current.Application("AutomationStatusCollection"), AutomationStatusCollection)
 
-        Return RequiredStatus
+            'Create the current status item from the Application Object and add it to the collection
+            Dim RequiredStatus As AutomationStatus
+            RequiredStatus = oCurrentStatus.Add(UserAccount)
+
+            Return RequiredStatus
+
+        End SyncLock
 
     End Function
 
@@ -72,22 +80,26 @@ Public Class AutomationStatusCollection
     ''' </summary>
     Public Function Add(ByVal ProvisionAccount As String) As AutomationStatus
 
-        'Checks whether the account is already within the collection, and if so removes it.
-        Dim AccountFound As AutomationStatus
+        SyncLock StatusLock
 
-        AccountFound = FindByName(ProvisionAccount)
+            'Checks whether the account is already within the collection, and if so removes it.
+            Dim AccountFound As AutomationStatus
 
-        'Removes the Account from the collection
-        If Not AccountFound Is Nothing Then
+            AccountFound = FindByName(ProvisionAccount)
 
-            Remove(AccountFound)
+            'Removes the Account from the collection
+            If Not AccountFound Is Nothing Then
 
-        End If
+                Remove(AccountFound)
 
-        Dim CurrentStatus As New AutomationStatus(ProvisionAccount)
-        MyBase.Add(CurrentStatus)
+            End If
 
-        Return CurrentStatus
+            Dim CurrentStatus As New AutomationStatus(ProvisionAccount)
+            MyBase.Add(CurrentStatus)
+
+            Return CurrentStatus
+
+        End SyncLock
 
     End Function
 
