@@ -266,8 +266,6 @@ Public Class DirectoryAgent
                     ' Set the new access settings.
                     Directory.SetAccessControl(DestinationPath, dSecurity)
                 Else
-                    AuditEvent("Enabled NTFS inheritance for Directory " & oDirectoryTask.DirectoryPath & " on Server " & oDirectoryTask.FileServer, AuditType.Success)
-
                     ' The DACL written here holds no explicit entries and is unprotected, so
                     ' access comes from what the parent passes down.
                     Dim dSecurity As New DirectorySecurity
@@ -277,6 +275,7 @@ Public Class DirectoryAgent
 
                     ' Set the new access settings.
                     Directory.SetAccessControl(DestinationPath, dSecurity)
+                    AuditEvent("Enabled NTFS inheritance for Directory " & oDirectoryTask.DirectoryPath & " on Server " & oDirectoryTask.FileServer, AuditType.Success)
 
                 End If
 
@@ -302,16 +301,28 @@ Public Class DirectoryAgent
     End Sub
 
     ''' <summary>
-    ''' Deletes every share on this machine whose path equals DestinationPath, and returns how many
+    ''' Deletes every share on the server that DestinationPath points to whose path matches it, and returns how many
     ''' were found. The first failed delete throws, and shares already deleted stay deleted.
     ''' </summary>
     Private Function RemoveShares(ByVal DestinationPath As String) As Integer
 
-        Dim oManagementScope = New ManagementScope("\\" & Environment.MachineName & "\root\cimv2")
+        Dim sServer As String = Environment.MachineName
+        Dim sSharePath As String = DestinationPath
+        ' An admin share path such as \\FS01\D$\Data\Team is split into the server FS01 and the
+        ' path as that server sees it, D:\Data\Team.
+        If DestinationPath.StartsWith("\\") Then
+            Dim sParts() As String = DestinationPath.Substring(2).Split(New Char() {"\"c}, 2)
+            If sParts.Length = 2 AndAlso sParts(1).Length >= 2 AndAlso sParts(1)(1) = "$"c Then
+                sServer = sParts(0)
+                sSharePath = sParts(1).Substring(0, 1) & ":" & sParts(1).Substring(2)
+            End If
+        End If
+
+        Dim oManagementScope = New ManagementScope("\\" & sServer & "\root\cimv2")
 
         ' The path goes inside a quoted WQL literal, so it is passed through
         ' AutomationSupport.JavaScriptEncode first.
-        Dim oObjectQuery = New ObjectQuery("SELECT * FROM Win32_Share WHERE Path='" & AutomationSupport.JavaScriptEncode(DestinationPath) & "'")
+        Dim oObjectQuery = New ObjectQuery("SELECT * FROM Win32_Share WHERE Path='" & AutomationSupport.JavaScriptEncode(sSharePath) & "'")
 
         Dim oManagementObjectSearcher = New ManagementObjectSearcher(oManagementScope, oObjectQuery)
         ' The query fails if the server does not answer within 30 seconds, so the run does not
@@ -324,7 +335,10 @@ Public Class DirectoryAgent
         For Each oManagementObject As ManagementObject In oManagementObjectCollection
 
             Try
-                oManagementObject.InvokeMethod("Delete", Nothing)
+                Dim oDeleteResult = oManagementObject.InvokeMethod("Delete", Nothing)
+                If CInt(oDeleteResult) <> 0 Then
+                    Throw New ApplicationException("error code: " & CInt(oDeleteResult))
+                End If
                 AuditEvent("Directory Share: " & oManagementObject.Properties("Name").Value.ToString & " for path """ & DestinationPath & """ has been removed", AuditType.Success)
             Catch ex As Exception
                 Throw New ApplicationException("Could not remove Share " & oManagementObject.Properties("Name").Value.ToString & " - " & ex.Message)
