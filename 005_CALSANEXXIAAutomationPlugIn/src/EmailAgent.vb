@@ -40,46 +40,48 @@ Public Class EmailAgent
             XIAConfig.LoadConfiguration()
 
             'Makes the Connection to the Server
-            Dim mySmtpClient As New SmtpClient(XIAConfig.XIAGeneralSettings.MailServer, XIAConfig.XIAGeneralSettings.MailServerPort)
+            Using mySmtpClient As New SmtpClient(XIAConfig.XIAGeneralSettings.MailServer, XIAConfig.XIAGeneralSettings.MailServerPort)
 
-            'Create the new mail object 
-            Dim oMailMessage As New MailMessage()
+                'Create the new mail object 
+                Using oMailMessage As New MailMessage()
 
-            'Sets the From 
-            oMailMessage.From = New MailAddress(XIAConfig.XIAGeneralSettings.MailServerFrom, "XIA Automation Server")
+                    'Sets the From 
+                    oMailMessage.From = New MailAddress(XIAConfig.XIAGeneralSettings.MailServerFrom, "XIA Automation Server")
 
-            'Then Sets the Varibles 
-            oMailMessage.Subject = oEmailTask.Subject
-            ' Each entry must parse as an address. An invalid one throws here, and nothing is
-            ' sent.
-            For Each EmailTo As String In oEmailTask.EmailTo
+                    'Then Sets the Varibles 
+                    oMailMessage.Subject = oEmailTask.Subject
+                    ' Each entry must parse as an address. An invalid one throws here, and nothing is
+                    ' sent.
+                    For Each EmailTo As String In oEmailTask.EmailTo
 
-                oMailMessage.To.Add(EmailTo)
+                        oMailMessage.To.Add(EmailTo)
 
-            Next
+                    Next
 
-            'Sets the CCs
-            For Each EmailCC As String In oEmailTask.EmailCC
+                    'Sets the CCs
+                    For Each EmailCC As String In oEmailTask.EmailCC
 
-                oMailMessage.CC.Add(EmailCC)
+                        oMailMessage.CC.Add(EmailCC)
 
-            Next
+                    Next
 
-            'Sets the BCCs
-            For Each EmailBCC As String In oEmailTask.EmailBCC
+                    'Sets the BCCs
+                    For Each EmailBCC As String In oEmailTask.EmailBCC
 
-                oMailMessage.Bcc.Add(EmailBCC)
+                        oMailMessage.Bcc.Add(EmailBCC)
 
-            Next
+                    Next
 
-            'Sets the Email to HTML
-            oMailMessage.IsBodyHtml = True
-            ' The body is sent as HTML, so markup inside expanded variable values is rendered by
-            ' the mail client.
-            oMailMessage.Body = oEmailTask.MessageBody
+                    'Sets the Email to HTML
+                    oMailMessage.IsBodyHtml = True
+                    ' The body is sent as HTML, so markup inside expanded variable values is rendered by
+                    ' the mail client.
+                    oMailMessage.Body = oEmailTask.MessageBody
 
-            ' Send blocks until the mail server accepts or rejects the message.
-            mySmtpClient.Send(oMailMessage)
+                    ' Send blocks until the mail server accepts or rejects the message.
+                    mySmtpClient.Send(oMailMessage)
+                End Using
+            End Using
 
             'Logs the success
             AuditEvent("Email Message Sent", AuditType.Success)
