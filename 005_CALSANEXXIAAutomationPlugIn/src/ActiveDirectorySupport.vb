@@ -145,6 +145,28 @@ Public Class ActiveDirectorySupport
         Return Value.Replace("\", "\5c").Replace("*", "\2a").Replace("(", "\28").Replace(")", "\29").Replace(ChrW(0), "\00")
     End Function
 
+    Public Shared Function EscapeDnValue(ByVal Value As String) As String
+        ' escape the characters that have a special meaning in a distinguished name
+        If Value Is Nothing Then Return ""
+        Dim oBuilder As New System.Text.StringBuilder()
+        For i As Integer = 0 To Value.Length - 1
+            Dim c As Char = Value(i)
+            Select Case c
+                Case ","c, "+"c, """"c, "\"c, "<"c, ">"c, ";"c, "="c
+                    oBuilder.Append("\"c).Append(c)
+                Case "#"c
+                    If i = 0 Then oBuilder.Append("\"c)
+                    oBuilder.Append(c)
+                Case " "c
+                    If i = 0 OrElse i = Value.Length - 1 Then oBuilder.Append("\"c)
+                    oBuilder.Append(c)
+                Case Else
+                    oBuilder.Append(c)
+            End Select
+        Next
+        Return oBuilder.ToString()
+    End Function
+
     ''' <summary>
     ''' Return all the possible options within the Active Directory Search Fields
     ''' </summary>

@@ -27,6 +27,8 @@ Public Class GroupCreateAgent : Inherits AutomationAgent
     ''' together with the task.
     ''' </summary>
     Public Sub ExecuteAction(ByVal oGroupCreateTask As GroupCreateTask)
+        Dim oDirectorySearcher As DirectoryServices.DirectorySearcher = Nothing
+        Dim oSearchResultCollection As DirectoryServices.SearchResultCollection = Nothing
         Try
             AutomationTaskName = oGroupCreateTask.TaskName
             Me.oGroupCreateTask = oGroupCreateTask
@@ -36,12 +38,12 @@ Public Class GroupCreateAgent : Inherits AutomationAgent
             Dim oLDAPParameters As LDAPParameters = ActiveDirectorySupport.ConvertLDAPPath(oGroupCreateTask.LDAPPath)
 
             'First verify if the Group already exists by searching for it at the specified LDAP path
-            Dim oDirectorySearcher As New DirectoryServices.DirectorySearcher("LDAP://" & oLDAPParameters.DomainDN)
+            oDirectorySearcher = New DirectoryServices.DirectorySearcher("LDAP://" & oLDAPParameters.DomainDN)
             ' The search starts at the domain root, not the configured path, so a group with the
             ' same name anywhere in the domain counts as existing and is the one updated or moved.
             ' The name is escaped so characters such as * or ( cannot change the filter.
             oDirectorySearcher.Filter = "(&(objectCategory=group)(name=" & EscapeLdapFilterValue(oGroupCreateTask.GroupName) & "))"
-            Dim oSearchResultCollection As DirectoryServices.SearchResultCollection = oDirectorySearcher.FindAll
+            oSearchResultCollection = oDirectorySearcher.FindAll
             Dim GroupExists As Boolean = Not (oSearchResultCollection.Count = 0)
 
             TraceEvent("Group Exists: " & GroupExists)
@@ -94,7 +96,7 @@ Public Class GroupCreateAgent : Inherits AutomationAgent
                     ' Children.Add only prepares the entry. The group is written to the directory
                     ' by the first CommitChanges in SetGroupProperties, so a failure before that
                     ' commit leaves no group behind.
-                    oNewGroupEntry = oLDAPParameters.DestinationEntry.Children.Add("CN=" & oGroupCreateTask.GroupName, "group")
+                    oNewGroupEntry = oLDAPParameters.DestinationEntry.Children.Add("CN=" & ActiveDirectorySupport.EscapeDnValue(oGroupCreateTask.GroupName), "group")
                     SetGroupProperties(False)
                     AuditEvent("Created new Active Directory Group " & oGroupCreateTask.GroupName & " at LDAP://" & oLDAPParameters.CompletePathDN, AuditType.Success)
                 Catch ex As Exception
@@ -104,6 +106,9 @@ Public Class GroupCreateAgent : Inherits AutomationAgent
         Catch ex As Exception
             ' Report the Failure
             ReportFailure(ex, oGroupCreateTask)
+        Finally
+            If oSearchResultCollection IsNot Nothing Then oSearchResultCollection.Dispose()
+            If oDirectorySearcher IsNot Nothing Then oDirectorySearcher.Dispose()
         End Try
     End Sub
 
@@ -212,22 +217,30 @@ Public Class GroupCreateAgent : Inherits AutomationAgent
         ' which also have objectClass user, are not matched.
         oDirectorySearcher.Filter = "(|(&(objectClass=group)(objectCategory=group)(samAccountName=" & oFilterAccountName & "))(&(objectClass=user)(objectCategory=person)(samAccountName=" & oFilterAccountName & ")))"
 
-        Dim oSearchResultCollection As DirectoryServices.SearchResultCollection = oDirectorySearcher.FindAll
-        If oSearchResultCollection.Count = 0 Then Throw New ApplicationException("The Account """ & AccountPath & """ could not be found")
+        Dim oSearchResultCollection As DirectoryServices.SearchResultCollection = Nothing
+        Dim oAccount As DirectoryServices.DirectoryEntry = Nothing
+        Try
+            oSearchResultCollection = oDirectorySearcher.FindAll
+            If oSearchResultCollection.Count = 0 Then Throw New ApplicationException("The Account """ & AccountPath & """ could not be found")
 
-        ' have now found the account
-        Dim oAccount As DirectoryServices.DirectoryEntry = oSearchResultCollection(0).GetDirectoryEntry
-        ' determine if the object should be added or removed
-        If Not oADSIGroup.IsMember(oAccount.Path) AndAlso Action = AddRemoveAction.Add Then
-            ' the account is not a member of the group and it must be added
-            oADSIGroup.Add(oAccount.Path)
-        End If
-        ' As with the add above, the IsMember check turns removing a non-member into a no-op, so
-        ' repeated runs give the same membership.
-        If oADSIGroup.IsMember(oAccount.Path) AndAlso Action = AddRemoveAction.Remove Then
-            ' the account is a member of the group and it must be removed
-            oADSIGroup.Remove(oAccount.Path)
-        End If
+            ' have now found the account
+            oAccount = oSearchResultCollection(0).GetDirectoryEntry
+            ' determine if the object should be added or removed
+            If Not oADSIGroup.IsMember(oAccount.Path) AndAlso Action = AddRemoveAction.Add Then
+                ' the account is not a member of the group and it must be added
+                oADSIGroup.Add(oAccount.Path)
+            End If
+            ' As with the add above, the IsMember check turns removing a non-member into a no-op, so
+            ' repeated runs give the same membership.
+            If oADSIGroup.IsMember(oAccount.Path) AndAlso Action = AddRemoveAction.Remove Then
+                ' the account is a member of the group and it must be removed
+                oADSIGroup.Remove(oAccount.Path)
+            End If
+        Finally
+            If oAccount IsNot Nothing Then oAccount.Dispose()
+            If oSearchResultCollection IsNot Nothing Then oSearchResultCollection.Dispose()
+            oDirectorySearcher.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
