@@ -80,15 +80,16 @@ Public Class MailboxEnableAgent
         TraceEvent("Exchange 2000/2003 Provision Creating Mailbox at path: " & sNewMailboxPath.ToString)
 
         ' - Bind directly to the User Object
-        Dim oParent As DirectoryEntry = ActiveDirectorySupport.LocateUserAccount(oMailboxEnableTask.ExchangeAccountName)
+        Using oParent As DirectoryEntry = ActiveDirectorySupport.LocateUserAccount(oMailboxEnableTask.ExchangeAccountName)
 
-        ' Create the Mailbox
-        Dim objMb As IMailboxStore = oParent.NativeObject
-        ' CreateMailbox changes only the cached user object. CommitChanges writes it to the
-        ' directory.
-        objMb.CreateMailbox(sNewMailboxPath.ToString())
-        ' Commit the changes for safety...
-        oParent.CommitChanges()
+            ' Create the Mailbox
+            Dim objMb As IMailboxStore = oParent.NativeObject
+            ' CreateMailbox changes only the cached user object. CommitChanges writes it to the
+            ' directory.
+            objMb.CreateMailbox(sNewMailboxPath.ToString())
+            ' Commit the changes for safety...
+            oParent.CommitChanges()
+        End Using
 
     End Sub
 
