@@ -81,6 +81,11 @@ Public Class OUCreateAgent
         Catch Ex As Exception
             ReportFailure(Ex, oOUCreateTask)
 
+        Finally
+            If oNewOUEntry IsNot Nothing Then
+                oNewOUEntry.Dispose()
+                oNewOUEntry = Nothing
+            End If
         End Try
 
 
