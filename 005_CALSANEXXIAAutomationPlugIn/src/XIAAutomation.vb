@@ -173,6 +173,7 @@ Public Class XIAAutomation
             ' Only an incomplete run blocks a new one. The status of a finished run is replaced.
             If Not oAutomationStatus Is Nothing Then
                 If Not oAutomationStatus.ActionsComplete Then
+                    oAutomationStatus = Nothing
                     Throw New ApplicationException("There is already a Automation in progress for your user account (" & CurrentUserAccount & ")")
                 End If
             End If
@@ -212,10 +213,11 @@ Public Class XIAAutomation
             End If
 
             'Check the validity of the passed Variable Dictionaries
-            For Each VariableDictionary In oVariableDictionaries
+            For Each VariableDictionary In New System.Collections.Generic.List(Of VariableDictionary)(oVariableDictionaries)
 
                 If VariableDictionary Is Nothing Then
                     oVariableDictionaries.Remove(VariableDictionary)
+                    Continue For
                 End If
 
                 ' A single null entry in any dictionary rejects the whole request.
@@ -336,7 +338,9 @@ Public Class XIAAutomation
 
         Catch ex As Exception
             oAutomationStatus.CurrentStatus = "Overall Automation FAILED: " & ex.Message
-            oAutomationEngine.SetOverallResult("Overall Automation FAILED: " & ex.Message)
+            If oAutomationEngine IsNot Nothing Then
+                oAutomationEngine.SetOverallResult("Overall Automation FAILED: " & ex.Message)
+            End If
             XIAShared.Trace("Overall Automation Failed - Total: " & oAutomationStatus.TasksTotal.ToString & " Fail: " & oAutomationStatus.TasksFail.ToString & " Attempted: " & oAutomationStatus.TasksComplete.ToString)
         Finally
             ' Without this, the user could never start another run, because DO_Automation refuses
