@@ -179,6 +179,8 @@ Partial Class configuration
             SaveSettings()
 
             Response.Redirect("default.aspx")
+        Catch ex As System.Threading.ThreadAbortException
+            ' Response.Redirect ends the response this way; the abort carries on by itself.
         Catch ex As Exception
             HandleError(ex)
         End Try

@@ -148,6 +148,7 @@ Public Class ConfigurationSaveTests
         Browser.PostBack("configuration.aspx", "", "", "txtXIADescription", "Pages test server", "txtMailServer", "127.0.0.1",
                          "txtMailServerPort", "2600", "txtMailFrom", "pages@example.test", "btnSave", " Save ")
         Assert.Equal(HttpStatusCode.Found, Browser.Response.StatusCode)
+        Assert.Null(Browser.Text("XIAError_lblErrorMessage"))
         Dim Config As New XmlDocument
         Config.Load(Path.Combine(Site.SitePath, "web.config"))
         Assert.Equal("Pages test server", Config.SelectSingleNode("/configuration/appSettings/add[@key='XIADescription']/@value").Value)
