@@ -204,7 +204,7 @@ Public Class AccountCreateAgent
                     TraceEvent("Creating account with CN " & sCN)
                     ' Children.Add only stages the object. It is written to the directory at the
                     ' first CommitChanges in SetAccountProperties, after sAMAccountName is set.
-                    oNewAccount = oTarget.DestinationEntry.Children.Add("CN=" & sCN, "user")
+                    oNewAccount = oTarget.DestinationEntry.Children.Add("CN=" & ActiveDirectorySupport.EscapeDnValue(sCN), "user")
 
                     'Populate the account properties
                     SetAccountProperties()

@@ -26,7 +26,7 @@ Public Class OUCreateAgent
             Dim oLDAPParameters = ActiveDirectorySupport.ConvertLDAPPath(oOUCreateTask.LDAPPath)
 
             'First determine if the OU already exists
-            Dim sOULDAPPath = "LDAP://OU=" & oOUCreateTask.OUName & "," & oLDAPParameters.CompletePathDN
+            Dim sOULDAPPath = "LDAP://OU=" & ActiveDirectorySupport.EscapeDnValue(oOUCreateTask.OUName) & "," & oLDAPParameters.CompletePathDN
 
             Dim bExists As Boolean
             Try
@@ -42,7 +42,7 @@ Public Class OUCreateAgent
 
             'Update if the OU already exists
             If bExists Then
-                oNewOUEntry = New DirectoryEntry("LDAP://OU=" & oOUCreateTask.OUName & "," & oLDAPParameters.CompletePathDN)
+                oNewOUEntry = New DirectoryEntry("LDAP://OU=" & ActiveDirectorySupport.EscapeDnValue(oOUCreateTask.OUName) & "," & oLDAPParameters.CompletePathDN)
 
                 'First determine if the OU has to be updated
                 If Not oOUCreateTask.UpdateExisting Then
@@ -62,7 +62,7 @@ Public Class OUCreateAgent
             Else  'Create the OU
                 Try
 
-                    oNewOUEntry = oLDAPParameters.DestinationEntry.Children.Add("OU=" & oOUCreateTask.OUName, "organizationalUnit")
+                    oNewOUEntry = oLDAPParameters.DestinationEntry.Children.Add("OU=" & ActiveDirectorySupport.EscapeDnValue(oOUCreateTask.OUName), "organizationalUnit")
 
                     ' The OU is committed before its properties are set. If a property then fails,
                     ' the new OU remains and the error is reported as a failed creation.
