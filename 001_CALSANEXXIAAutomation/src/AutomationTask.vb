@@ -312,7 +312,7 @@ Public MustInherit Class AutomationTask
             ' Iterate through the Objects
             Dim oPropertyInfo As PropertyInfo
             For Each oPropertyInfo In oObject.GetType().GetProperties()
-                If oPropertyInfo.PropertyType.Name = "String" Then
+                If oPropertyInfo.PropertyType.Name = "String" AndAlso oPropertyInfo.GetIndexParameters().Length = 0 Then
                     Dim Value As String = oPropertyInfo.GetValue(oObject, Nothing).ToString
                     If Regex.Match(Value, "\[" & VariableName & "]", RegexOptions.IgnoreCase).Captures.Count Then
                         Return True
@@ -447,7 +447,7 @@ Public MustInherit Class AutomationTask
         ' Iterate through the Objects
         Dim oPropertyInfo As PropertyInfo
         For Each oPropertyInfo In oObject.GetType().GetProperties()
-            If oPropertyInfo.PropertyType.Name = "String" Then
+            If oPropertyInfo.PropertyType.Name = "String" AndAlso oPropertyInfo.GetIndexParameters().Length = 0 Then
                 Dim Value As String = oPropertyInfo.GetValue(oObject, Nothing).ToString
                 If Regex.Match(Value, "\[[^\]]*\]", RegexOptions.IgnoreCase).Captures.Count Then
                     Return True
@@ -522,11 +522,11 @@ Public MustInherit Class AutomationTask
             ' Iterate throught each property
             Dim oPropertyInfo As PropertyInfo
             For Each oPropertyInfo In oObject.GetType().GetProperties()
-                If oPropertyInfo.PropertyType.Name = "String" Then
+                If oPropertyInfo.PropertyType.Name = "String" AndAlso oPropertyInfo.GetIndexParameters().Length = 0 Then
                     Dim Value As String = oPropertyInfo.GetValue(oObject, Nothing).ToString
                     Dim NewString As String = Regex.Replace(Value, "\[" & VariableName & "]", NewValue, RegexOptions.IgnoreCase)
-                    ' Every string property is written back, even when nothing matched. Each
-                    ' public string property must therefore have a setter.
+                    ' Every string property without an index is written back, even when nothing
+                    ' matched. Each such public property must therefore have a setter.
                     oPropertyInfo.SetValue(oObject, NewString, Nothing)
                 End If
                 ' NewValueIsVariable also decides whether output sections are entered. A

@@ -187,14 +187,16 @@ Public Class VariableAnswerCollection
             End Try
         End If
         ' add user-defined Variables
-        For Each VariableEntry As VariableDictionaryEntry In oVariableDictionary.Variables
-            ' User variables cannot replace system variables or repeat a name in a different case.
-            ' This check reports the clash before Add would fail on the duplicate.
-            If Me.ContainsKey(VariableEntry.VariableName) Then
-                Throw New ApplicationException("WARNING: When expanding System Variables XIA encountered a duplicate key in the Variable Dictionary: " & VariableEntry.VariableName)
-            End If
-            Add(VariableEntry.VariableName, VariableEntry.VariableValue)
-        Next
+        If Not oVariableDictionary.Variables Is Nothing Then
+            For Each VariableEntry As VariableDictionaryEntry In oVariableDictionary.Variables
+                ' User variables cannot replace system variables or repeat a name in a different case.
+                ' This check reports the clash before Add would fail on the duplicate.
+                If Me.ContainsKey(VariableEntry.VariableName) Then
+                    Throw New ApplicationException("WARNING: When expanding System Variables XIA encountered a duplicate key in the Variable Dictionary: " & VariableEntry.VariableName)
+                End If
+                Add(VariableEntry.VariableName, VariableEntry.VariableValue)
+            Next
+        End If
     End Sub
 End Class
 #End Region

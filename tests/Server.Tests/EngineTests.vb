@@ -229,6 +229,10 @@ Public Class EngineTests
         Dim Notes As String = "Password for [UserName] is [Password]"
         VariableSupport.ExpandVariables(Notes, Values("jsmith"), "XIA\jsmith", "New Starter")
         Assert.Equal("Password for jsmith is P@$$w0rd", Notes)
+        ' A profile without user variables still expands the system ones
+        Dim Heading As String = "Started by [$XIAUserName] for [$AutomationProfileName]"
+        VariableSupport.ExpandVariables(Heading, New VariableDictionary, "XIA\jsmith", "New Starter")
+        Assert.Equal("Started by XIA\jsmith for New Starter", Heading)
     End Sub
 
 End Class
